@@ -538,7 +538,7 @@ Friend Class dlgTextSearch
           For ndx = 0 To .Items.Count - 1
             lbxText = .Items(ndx).ToString
             ' An item is checked only if its exact label appears in the saved list.
-            .SetItemChecked(ndx, userFileTypesArr.Contains(Of String)(lbxText))
+            .SetItemChecked(ndx, userFileTypesArr.Contains(lbxText))
           Next ndx
 
         End With

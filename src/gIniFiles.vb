@@ -39,10 +39,6 @@ Friend NotInheritable Class gIniFiles
     ''' Ansi declarations marshal strings through the system code page, so characters outside it do
     ''' not round-trip.
     ''' </summary>
-    Friend Declare Ansi Function WritePrivateProfileString Lib "kernel32" _
-    Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, _
-        ByVal lpKeyName As String, ByVal lpString As String, _
-        ByVal lpFileName As String) As Integer
 
 #End Region
 
@@ -51,12 +47,6 @@ Friend NotInheritable Class gIniFiles
     Friend Declare Ansi Function WritePrivateProfileSection Lib "kernel32" _
     Alias "WritePrivateProfileSectionA" (ByVal lpAppName As String, _
         ByVal lpString As String, ByVal lpFileName As String) As Integer
-
-    Friend Declare Ansi Function GetPrivateProfileString Lib "kernel32" _
-    Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, _
-        ByVal lpKeyName As String, ByVal lpDefault As String, _
-        ByVal lpReturnedString As String, ByVal nSize As Integer, _
-        ByVal lpFileName As String) As Integer
 
     Friend Declare Ansi Function GetPrivateProfileSection Lib "kernel32" _
     Alias "GetPrivateProfileSectionA" (ByVal lpAppName As String, _

@@ -12,15 +12,8 @@ Friend NotInheritable Class gPrefs
     ''' These are the ANSI entry points, so strings pass through the system code page. Characters
     ''' that code page cannot represent do not survive a round trip.
     ''' </summary>
-    Friend Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (
-        ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-
     Friend Declare Function WritePrivateProfileSection Lib "kernel32" Alias "WritePrivateProfileSectionA" (
         ByVal lpAppName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-
-    Friend Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (
-        ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String,
-        ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
     Friend Declare Function GetPrivateProfileSection Lib "kernel32" Alias "GetPrivateProfileSectionA" (
         ByVal lpAppName As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
