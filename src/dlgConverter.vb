@@ -880,8 +880,8 @@ Friend Class dlgConverter
                             End Select
                         Case "cup(s)"
                             Select Case strTo.ToLower
-                                Case "liter(s)", "cubic decimeter(s)" : dblValue = dblNum * 0.0018
-                                Case "milliliter(s)", "cubic centimeter(s)" : dblValue = dblNum * 1.8
+                                Case "liter(s)", "cubic decimeter(s)" : dblValue = dblNum * 0.2366
+                                Case "milliliter(s)", "cubic centimeter(s)" : dblValue = dblNum * 236.6
                                 Case "quart(s)" : dblValue = dblNum / 4
                                 Case "pint(s)" : dblValue = dblNum / 2
                                 Case "gallon(s)" : dblValue = dblNum / 16
@@ -898,9 +898,9 @@ Friend Class dlgConverter
                                 Case "quart(s)" : dblValue = dblNum * 29.91
                                 Case "pint(s)" : dblValue = dblNum * 59.83
                                 Case "gallon(s)" : dblValue = dblNum * 7.478
-                                Case "cup(s)" : dblValue = dblNum * 239.2
+                                Case "cup(s)" : dblValue = dblNum * 119.7
                                 Case "cubic feet" : dblValue = dblNum
-                                Case "fluid ounce(s)" : dblValue = dblNum * 1913.6
+                                Case "fluid ounce(s)" : dblValue = dblNum * 957.5
                                 Case "cubic inch(es)" : dblValue = dblNum * 1728
                                 Case Else : dblValue = -1
                             End Select
@@ -952,7 +952,7 @@ Friend Class dlgConverter
                                 Case "meters/hour" : dblValue = dblNum * 1609.0#
                                 Case "meters/second" : dblValue = dblNum * 0.447
                                 Case "feet/hour" : dblValue = dblNum * 5280.0#
-                                Case "knots/hour" : dblValue = dblNum * 1.15078
+                                Case "knots/hour" : dblValue = dblNum * 0.869
                                 Case Else : dblValue = -1
                             End Select
                         Case "meters/hour"

@@ -860,7 +860,7 @@ Friend Class dlgFinancials
             _timeMonthlyPymt = CDbl(s)
             txtTimeMonthPymt.Text = FormatCurrency(_timeMonthlyPymt, 2, , , )
 
-            _timeNumMonths = NPer(_timeIntRate / 12, _timeMonthlyPymt, _timeLoanAmount, 0, DueDate.EndOfPeriod)
+            _timeNumMonths = NPer(_timeIntRate / 12, -_timeMonthlyPymt, _timeLoanAmount, 0, DueDate.EndOfPeriod)
             If _timeNumMonths < 0 Then
                 _timeNumMonths = _timeNumMonths * -1
             End If

@@ -63,7 +63,7 @@ Friend Class dlgFolders
 
         Dim rootFolder As String = ""
         If Me._entry1IsFile Then
-            gUtils.ShowOpenDialog("Choose SOURCE File", Me.txtFolder1.Text, "", False)
+            rootFolder = gUtils.ShowOpenDialog("Choose SOURCE File", "", Me.txtFolder1.Text, False)
         Else
             rootFolder = gUtils.ShowOpenFolder("Choose the SOURCE Folder", Me.txtFolder1.Text)
         End If
@@ -81,7 +81,7 @@ Friend Class dlgFolders
 
         Dim rootFolder As String = ""
         If Me._entry2IsFile Then
-            gUtils.ShowOpenDialog("Choose TARGET File", Me.txtFolder2.Text, "", False)
+            rootFolder = gUtils.ShowOpenDialog("Choose TARGET File", "", Me.txtFolder2.Text, False)
         Else
             rootFolder = gUtils.ShowOpenFolder("Choose the TARGET Folder", Me.txtFolder2.Text)
         End If

@@ -447,12 +447,12 @@ Friend Class dlgSalesEdit
 
         On Error Resume Next
 
-        ' A generator stored on the record takes precedence over the SalesPrefs default. If both
+        ' A generator stored on the record takes precedence over the Sales Settings default. If both
         ' are empty, the license key is left unchanged.
         Dim s As String = Me.Key_Code_Generator.Text
 
         If s.Length = 0 Then
-            s = gPrefs.ReadSetting("SalesPrefs", "SalesKeyGenerator", False)
+            s = gPrefs.ReadSetting("SalesSettings", "SalesKeyGenerator", False)
         End If
 
         If s.Length > 0 Then

@@ -529,6 +529,12 @@ Friend Class dlgShortcuts
 
     End Sub
 
+    Private Sub btnVerify_Click(sender As Object, e As System.EventArgs) Handles btnVerify.Click
+        ' Marks the entries whose file or folder is gone, then shows the list again.
+        gApp.VerifyFileBeans()
+        InitializeFormData(False)
+    End Sub
+
     Private Sub btnCopyPath_Click(sender As Object, e As System.EventArgs) Handles btnCopyPath.Click
         AddEditRow(False, False, False, False, True)
 

@@ -1173,7 +1173,7 @@ Friend Class dlgTextSearch
 
             ' Expand all merged cells to accomodate the number of rows/cols
             ' containing the merged cells
-            objSheet.UsedRange.Cells.UnMerg()
+            objSheet.UsedRange.Cells.UnMerge()
 
             rngUse = objSheet.UsedRange
             rngUse.Select()

@@ -148,7 +148,7 @@ Friend Class dlgZicZacZoe
             End Select
 
             ' After O's move the board is checked at once. After X's move the computer answers, if
-            ' it is on.
+            ' it is on, and its move checks the board; otherwise the board is checked at once.
             If _whichTurn = 1 Then
                 _whichTurn = 2
                 lblTurn.Text = "Player X - Your Turn Now... Player O - You're up next!"
@@ -159,6 +159,8 @@ Friend Class dlgZicZacZoe
                 'System Player
                 If _systemIsPlaying = True Then
                     SystemPlayerClick()
+                Else
+                    CheckForWinner()
                 End If
             End If
         Catch ex As Exception

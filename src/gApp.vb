@@ -71,7 +71,7 @@ Friend NotInheritable Class gApp
         Try
             ' Each feature is removed together with its trailing bar, so the rest of the list
             ' stays bar-separated.
-            If Not gUtils.IsThisMyComputer() Then returnValue = returnValue.Replace("Administration|", "")
+            If Not gUtils.IsThisMyComputer() Then returnValue = returnValue.Replace("~Administration|", "")
             ' AppOutlookActive is only set by ApplicationOpen, so calling this earlier always
             ' drops the Outlook feature.
             If Not AppOutlookActive Then returnValue = returnValue.Replace("Text Search in Outlook|", "")
@@ -226,14 +226,14 @@ Friend NotInheritable Class gApp
 #Region " Update Database Update Methods "
 
     ''' <summary>
-    ''' Sets each FileBeans row's File_Status to "Yes" or "No" by checking its file or folder on
+    ''' Sets each Desktop Shortcuts row's File_Status to "Yes" or "No" by checking its file or folder on
     ''' disk, and marks or unmarks missing entries in File_Name.
     ''' </summary>
     Friend Shared Function VerifyFileBeans() As Boolean
         Dim returnValue As Boolean = False
         Dim theData As DataTable = Nothing
         Dim theConnectionString As String = gData.CurrentConnectionString
-        Dim theTableName As String = "FileBeans"
+        Dim theTableName As String = TBL_SHORTCUTS
         Dim theFieldNames As String = "KeyID|File_Name|File_Path|File_Status|File_Description|Is_Folder"
         Dim theFieldTypes As String = "VARCHAR|VARCHAR|VARCHAR|VARCHAR|VARCHAR|VARCHAR"
         Dim theFilePath As String = ""
@@ -632,16 +632,6 @@ Friend NotInheritable Class gApp
         Try
             dRow.BeginEdit()
 
-            '  Check Category value.  If importing, set to 'Imported' if no value exists.
-            If dRow("Contact_Category").Length = 0 Then
-                If isImporting Then
-                    dRow("Contact_Category") = "Imported"
-                Else
-                    returnValue = "Please select a Category, or click 'Add Category' to add a new value."
-                    Exit Try
-                End If
-            End If
-
             ' Check Product_Name field.
             If dRow("Product_Name").Length = 0 Then
                 If isImporting Then
@@ -709,8 +699,8 @@ Friend NotInheritable Class gApp
             ' Add the License Key generator if needed.
             fullAddress = dRow("Key_Code_Generator").ToString
             If fullAddress.Length = 0 Then
-                ' Read the code generator from the SalesPrefs file.
-                fullAddress = gPrefs.ReadSetting("SalesPrefs", "SalesKeyGenerator", False)
+                ' Read the code generator saved by Sales Settings.
+                fullAddress = gPrefs.ReadSetting("SalesSettings", "SalesKeyGenerator", False)
             End If
             dRow("Key_Code_Generator") = fullAddress
 

@@ -893,7 +893,7 @@ Friend NotInheritable Class gOutlook
 					lastSel = gPrefs.ReadSetting("OutlookBeans", "OutlookFolder", False)
 
 				If dlgList.ShowList(lastSel, fList, _
-						"Select the Top Folder to Begin Search", "") Then
+						"", "Select the Top Folder to Begin Search") Then
 
 					gPrefs.SaveSetting("OutlookBeans", "OutlookFolder", lastSel, False)
 

@@ -268,8 +268,8 @@ Friend Class objPrintText
             Dim storedMargins As String = gPrefs.ReadSetting("PageSettings", "PrintMargins", False)
             If storedMargins.Length > 0 Then
                 Dim tMargins As String() = storedMargins.Split("|"c)
-                _leftMargin = CInt(tMargins(0))
-                _rightMargin = CInt(tMargins(1))
+                _rightMargin = CInt(tMargins(0))
+                _leftMargin = CInt(tMargins(1))
                 _topMargin = CInt(tMargins(2))
                 _btmMargin = CInt(tMargins(3))
                 tMargins = Nothing
