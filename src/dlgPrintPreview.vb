@@ -118,10 +118,25 @@ Friend Class dlgPrintPreview
             PrintPreviewControl.Font = New Font("Arial", _textSize, FontStyle.Regular)
 
             ' The preview dialog's built-in toolbar is looked up by the name "ToolStrip1". The
-            ' built-in buttons below are also looked up by their own names. If a name is missing,
-            ' the CType gives Nothing, the next line throws, and the Catch skips the rest of the
-            ' setup.
+            ' built-in buttons below are also looked up by their own names.
             myToolbar = CType(Me.Controls("ToolStrip1"), ToolStrip)
+            If myToolbar Is Nothing Then
+                ' Mono's dialog has a toolbar of its own (zoom, pages, close, and a print button
+                ' that does not print) under another name. The custom buttons then go on a new
+                ' toolbar, the built-in buttons looked up below stand there hidden, and Print is
+                ' one that prints the document.
+                myToolbar = New ToolStrip
+                For Each builtInName As String In {"onepage", "twopages", "threepages", "fourpages", "sixpages", "Close"}
+                    myToolbar.Items.Add(New ToolStripButton With {.Name = builtInName & "ToolStripButton", .Visible = False})
+                Next
+                myToolbar.Items.Add(New ToolStripButton("Print", Nothing, Sub()
+                                                                          ' The preview leaves its own controller on the document.
+                                                                          Me.Document.PrintController = New StandardPrintController
+                                                                          Me.Document.Print()
+                                                                      End Sub, "PrintToolStripButton"))
+                myToolbar.Items.Add(New ToolStripSplitButton With {.Name = "zoomToolStripSplitButton", .Visible = False})
+                Me.Controls.Add(myToolbar)
+            End If
             myToolbar.Font = New Font("Arial", _textSize, FontStyle.Regular)
             myToolbar.AutoSize = True
 
