@@ -6,7 +6,7 @@ Imports System.IO
 
 ''' <summary>
 ''' Full paths live in _fileList and only file names in lstFiles. A path is found again by matching
-''' "\" plus the listed name, so each listed name must stay unique.
+''' a separator ("\" or "/") plus the listed name, so each listed name must stay unique.
 ''' </summary>
 Friend Class dlgPDFMerger
   Inherits Form
@@ -126,7 +126,7 @@ Friend Class dlgPDFMerger
           Dim sFile As String = .SelectedItem.ToString
           ' Names are unique, so this suffix match removes only the one path behind the selected
           ' item.
-          _fileList.RemoveAll(Function(p) p.EndsWith("\" & sFile))
+          _fileList.RemoveAll(Function(p) p.EndsWith("\" & sFile) OrElse p.EndsWith("/" & sFile))
           .Items.RemoveAt(.SelectedIndex)
         End If
       End With
@@ -207,7 +207,7 @@ Friend Class dlgPDFMerger
           sFile = .SelectedItem.ToString
           For i = 0 To _fileList.Count - 1
             sPath = _fileList.Item(i)
-            If sPath.EndsWith("\" & sFile) Then
+            If sPath.EndsWith("\" & sFile) OrElse sPath.EndsWith("/" & sFile) Then
 
               If (openFile) Then
                 LaunchFile(sPath, 0, 0)
@@ -255,7 +255,7 @@ Friend Class dlgPDFMerger
 
               For k = 0 To _fileList.Count - 1
                 Dim sPath As String = _fileList.Item(k)
-                If sPath.EndsWith("\" & sFile) Then
+                If sPath.EndsWith("\" & sFile) OrElse sPath.EndsWith("/" & sFile) Then
                   al.Add(sPath)
                   Exit For
                 End If

@@ -634,6 +634,7 @@ Friend NotInheritable Class gOutlook
 			nRow.Item("Sender_Name") = mSendName
 			nRow.Item("Sender_Email_Address") = mSendEmail
 			nRow.Item("Subject_Text") = mSubject
+			nRow.Item("Importance_Tag") = mImportance
 			nRow.Item("Received_Date") = mRecvTime
 			nRow.Item("Email_Message") = mBody
 			nRow.Item("Attach_Count") = mAttachCount

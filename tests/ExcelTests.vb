@@ -1,4 +1,5 @@
 Public Class ExcelTests
+    Inherits ProgramTest
 
     <Fact>
     Public Sub ExportThenReadSpreadsheetRoundTripsTheRows()
