@@ -1,0 +1,75 @@
+Imports System.Reflection
+
+Public Class JobRuleTests
+    Inherits ProgramTest
+
+    Private Shared Function SalesTable() As DataTable
+        Dim sales As New dlgSales
+        Dim field As Func(Of String, String) = Function(name) CStr(GetType(dlgSales).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(sales))
+        Return gData.CreateEmptyTable(field("_fldNames"), field("_fldTypes"), gApp.TBL_SALES)
+    End Function
+
+    <Fact>
+    Public Sub SaleByHandGetsFeeNetAndTheSettingsKey()
+        gPrefs.SaveSetting("SalesSettings", "SalesKeyGenerator", "JellyBeans")
+        Dim sale As DataRow = SalesTable().NewRow
+        sale("Product_Name") = "JellyBeans"
+        sale("First_Name") = "Ann"
+        sale("Last_Name") = "Lee"
+        sale("City_Name") = "Austin"
+        sale("Product_Qty") = "1"
+        sale("Product_Price") = "100.00"
+        sale("Sales_Tax") = "7.00"
+
+        Assert.Equal("", gApp.ValidateInput(sale, False, gApp.TBL_SALES))
+        Assert.Equal(3.98, CDbl(sale("Merchant_Fee")), 2)
+        Assert.Equal(89.02, CDbl(sale("Net_Order")), 2)
+        Assert.True(gLicense.ValidateKeyCode(sale("License_Key").ToString, "JellyBeans"))
+        Assert.StartsWith("JellyBeans: Lee, Ann", sale("SalesBeans_ID").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub VerifyPathsMarksMissingShortcutsAndClearsTheMarkWhenBack()
+        Assert.True(gApp.VerifyDefaultDatabase())
+        Dim names As String = "KeyID|File_Name|File_Path|File_Status|File_Description|Is_Folder"
+        Dim types As String = "VARCHAR|VARCHAR|VARCHAR|VARCHAR|VARCHAR|VARCHAR"
+        Dim conn As String = gData.CurrentConnectionString
+        Dim target As String = Path.Combine(NewFolder(), "Notes.txt")
+        File.WriteAllText(target, "x")
+        Dim shortcut As DataRow = gData.CreateEmptyTable(names, types, gApp.TBL_SHORTCUTS).NewRow
+        shortcut.ItemArray = {"SC1", "Notes.txt", target, "Yes", "", "No"}
+        Assert.True(gData.BDFValidateTable(conn, gApp.TBL_SHORTCUTS, names, types, True))
+        Assert.Equal(1, gData.BDFSaveDataRow(shortcut, conn, gApp.TBL_SHORTCUTS, names, types))
+        Dim shortcutName As Func(Of String) = Function() gData.BDFReadData(conn, gApp.TBL_SHORTCUTS, names, types).Select("KeyID = 'SC1'")(0)("File_Name").ToString
+
+        File.Delete(target)
+        Assert.True(gApp.VerifyFileBeans())
+        Assert.StartsWith("*MISSING:", shortcutName())
+        File.WriteAllText(target, "x")
+        Assert.True(gApp.VerifyFileBeans())
+        Assert.Equal("Notes.txt", shortcutName())
+    End Sub
+
+    <Fact>
+    Public Sub FeatureListHidesAdministrationWholeOnOtherComputers()
+        Dim features As String() = gApp.AppFeatures.Split("|"c)
+        Assert.Contains("Backup & File Synchronization", features)
+        Assert.DoesNotContain(features, Function(f) f.StartsWith("~"))
+    End Sub
+
+    <Fact>
+    Public Sub ScrambledTextAndZippedFoldersComeBackUnchanged()
+        Assert.Equal("Hello World", gPrefs.UnencryptText(gPrefs.EncryptText("Hello World")))
+
+        Dim source As String = NewFolder()
+        File.WriteAllText(Path.Combine(source, "a.txt"), "alpha")
+        File.WriteAllText(Path.Combine(source, "b.txt"), "beta")
+        Dim zipFile As String = Path.Combine(NewFolder(), "folder.zip")
+        Dim target As String = NewFolder()
+        Assert.True(gFileZip.CompressFolder(source, zipFile))
+        Assert.True(gFileZip.UncompressFolder(zipFile, target))
+        Assert.Equal("beta", File.ReadAllText(Path.Combine(target, "b.txt")))
+        Assert.Equal(2, Directory.GetFiles(target).Length)
+    End Sub
+
+End Class
