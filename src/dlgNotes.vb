@@ -176,7 +176,8 @@ Friend Class dlgNotes
             gPrefs.SaveSetting(Me._locateKey, "MyNotesFontColor", Me.txtNotes.ForeColor.ToArgb.ToString, False)
             ' Trim also removes the line break that ReadSettings appended.
             sVal = Me.txtNotes.Text.Trim
-            sVal = sVal.Replace(vbCrLf, Me._lineDelim)
+            ' A text box under Mono breaks lines with vbLf alone, so both kinds are replaced.
+            sVal = sVal.Replace(vbCrLf, vbLf).Replace(vbLf, Me._lineDelim)
             gPrefs.SaveSetting(Me._locateKey, "MyNotesText", sVal, False)
 
         Catch ex As Exception
