@@ -1396,7 +1396,13 @@ Friend NotInheritable Class gUtils
                     End If
                 End If
 
-                System.Diagnostics.Process.Start(webUrl)
+                If Environment.OSVersion.Platform = PlatformID.Unix Then
+                    ' Mono cannot open an address through the shell; xdg-open hands it to the
+                    ' system's browser.
+                    System.Diagnostics.Process.Start("xdg-open", Chr(34) & webUrl & Chr(34))
+                Else
+                    System.Diagnostics.Process.Start(webUrl)
+                End If
             End If
         Catch ex As Exception
             gLogs.WriteToLog(ex, True, "")
@@ -2421,7 +2427,9 @@ Friend NotInheritable Class gUtils
         ' file with default settings.
         Dim p As New Process
         Try
-            p.StartInfo.FileName = filePath
+            ' The system opens the file by its path as written, so backslashes become this
+            ' system's separator.
+            p.StartInfo.FileName = filePath.Replace("\"c, IO.Path.DirectorySeparatorChar)
             If intOption = 0 Then
                 'For Open
                 p.StartInfo.UseShellExecute = True
@@ -2450,6 +2458,13 @@ Friend NotInheritable Class gUtils
                 p.StartInfo.Verb = "Print"
             End If
 
+            If p.StartInfo.UseShellExecute And Environment.OSVersion.Platform = PlatformID.Unix Then
+                ' Mono cannot open a document through the shell; xdg-open opens it with the
+                ' system's program.
+                p.StartInfo.Arguments = Chr(34) & p.StartInfo.FileName & Chr(34)
+                p.StartInfo.FileName = "xdg-open"
+                p.StartInfo.UseShellExecute = False
+            End If
             'VERB PROPERTIES ARE FIXED.  YOU CAN ONLY USE OPEN, PRINT, OR SAVEAS
             p.Start()
         Catch ex As Exception
