@@ -41,7 +41,7 @@ Public Class OutlookNamespace
 
     Friend Sub New()
         Dim rootPath As String = Environment.GetEnvironmentVariable("OUTLOOK_STORE")
-        If String.IsNullOrEmpty(rootPath) Then rootPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "OutlookStore")
+        If String.IsNullOrEmpty(rootPath) Then rootPath = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Documents", "OutlookStore")
         Directory.CreateDirectory(Path.Combine(rootPath, "Inbox"))
         Store = New OutlookStore(rootPath)
     End Sub
