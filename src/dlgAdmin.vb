@@ -481,7 +481,7 @@ Friend Class dlgAdmin
         End Try
     End Sub
 
-    Private Function CopyExeToAppFolder(ByVal srcPath As String, ByVal targPath As String) As Boolean
+    Private Function CopyExeToAppFolder(ByRef srcPath As String, ByRef targPath As String) As Boolean
         Dim bOK As Boolean = False
         Dim procCmd As New Process
         Dim cmd As String = ""
