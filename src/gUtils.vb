@@ -1488,6 +1488,8 @@ Friend NotInheritable Class gUtils
                 If dlgQuestion.ShowQuestion(userMessage, "Create System Report?", "fMain") = False Then Exit Sub
             End If
 
+            ' A new Linux account may have no desktop folder yet.
+            IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
             ' The old report is removed first, so the append below writes a fresh file.
             If IO.File.Exists(outputFile) Then IO.File.Delete(outputFile)
             Dim sysinfo As String = ReadSystemInfo(showMessages, readApplicationList)
