@@ -28,6 +28,18 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub ImageIsSavedInTheFormatOfTheTargetExtension()
+        Dim folder As String = NewFolder()
+        Dim source As String = Path.Combine(folder, "picture.png")
+        Using picture As New Bitmap(8, 8)
+            picture.Save(source, Imaging.ImageFormat.Png)
+        End Using
+        Dim target As String = Path.Combine(folder, "picture.jpg")
+        Assert.True(CBool(CallPrivate(New dlgConverter, "ConvertImageFormat", source, Nothing, target, "", False)))
+        Assert.Equal({&HFF, &HD8}, File.ReadAllBytes(target).Take(2).Select(Function(b) CInt(b)).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub TwoPlayerGameAnnouncesXsLineAtOnce()
         Dim form As New dlgZicZacZoe
         CallPrivate(form, "ClearTicTacToe")
@@ -35,6 +47,16 @@ Public Class CalculatorTests
             CallPrivate(form, "TTTButton_Click", square)
         Next
         Assert.StartsWith("Player X Wins!", form.lblRun.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ComputerBlocksALineOfX()
+        Dim form As New dlgZicZacZoe
+        form.chkSystem.Checked = True
+        CallPrivate(form, "ClearTicTacToe")
+        CallPrivate(form, "TTTButton_Click", 0)
+        CallPrivate(form, "TTTButton_Click", 1)
+        Assert.Equal("O", form.btnTTT2.Text)
     End Sub
 
 End Class
