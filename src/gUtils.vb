@@ -1976,14 +1976,17 @@ Friend NotInheritable Class gUtils
         Dim maxCharducks As Integer = 0
         Try
             ' A new PageSettings reads the default printer. If that fails, the Catch returns 0.
+            Dim printable As RectangleF = pgSet.PrintableArea
+            ' Mono reports no printable area, so the paper size stands in for it there.
+            If printable.IsEmpty Then printable = New RectangleF(0, 0, pgSet.PaperSize.Width, pgSet.PaperSize.Height)
             If pageOrientation = CDbl("0") Then
                 ' PrintableArea and Margins are in hundredths of an inch, hence the division by
                 ' 100. For example, 850 - 100 - 100 = 650, which gives 6.5 inches and 78
                 ' characters at 10 points. Orientation 0 measures across the width and any other
                 ' value across the height.
-                inchWide = CSng((pgSet.PrintableArea.Width - pgSet.Margins.Left - pgSet.Margins.Right) / 100)
+                inchWide = CSng((printable.Width - pgSet.Margins.Left - pgSet.Margins.Right) / 100)
             Else
-                inchWide = CSng((pgSet.PrintableArea.Height - pgSet.Margins.Top - pgSet.Margins.Bottom) / 100)
+                inchWide = CSng((printable.Height - pgSet.Margins.Top - pgSet.Margins.Bottom) / 100)
             End If
             'this is based on a COURIER New font
             Select Case CInt(fontSize)
