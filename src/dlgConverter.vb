@@ -455,10 +455,11 @@ Friend Class dlgConverter
     End Sub
 
     ''' <summary>
-    ''' Runs whenever cboType's text changes, including when settings are restored. It rebuilds both
+    ''' Runs whenever cboType's text or selection changes (Mono raises no TextChanged when an item is
+    ''' picked from the list), including when settings are restored. It rebuilds both
     ''' unit lists and clears the number and result, so a stale result never sits beside new units.
     ''' </summary>
-    Private Sub UpdateMeasurementValues(ByVal sender As Object, ByVal e As EventArgs) Handles cboType.TextChanged
+    Private Sub UpdateMeasurementValues(ByVal sender As Object, ByVal e As EventArgs) Handles cboType.TextChanged, cboType.SelectedIndexChanged
         Dim strType As String = cboType.Text
         Dim arrParts As String() = Nothing
         Dim strValue As String = ""

@@ -19,7 +19,6 @@ Public Class CalculatorTests
         Dim form As New dlgConverter
         CallPrivate(form, "InitializeConverters")
         form.cboType.SelectedItem = category
-        CallPrivate(form, "UpdateMeasurementValues", Nothing, EventArgs.Empty)
         form.cboFrom.SelectedItem = fromUnit
         form.cboTo.SelectedItem = toUnit
         form.txtNumber.Text = amount.ToString
