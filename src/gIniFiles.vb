@@ -35,11 +35,6 @@ Friend NotInheritable Class gIniFiles
     Private Const MAX_NSIZE As Integer = 32767
     Private Const EQDELIM As String = "="
 
-    ''' <summary>
-    ''' Ansi declarations marshal strings through the system code page, so characters outside it do
-    ''' not round-trip.
-    ''' </summary>
-
 #End Region
 
 #Region "External Functions"
@@ -80,8 +75,8 @@ Friend NotInheritable Class gIniFiles
     ''' <returns>The retrieved setting as a string.</returns>
     Private Shared Function ReadConfigFile(ByVal configFilePath As String, ByVal section As String,
         ByVal keyValue As String) As String
-        ' The Declare marshaller passes this ByVal string as a writable buffer. Filling it with
-        ' spaces gives the API room for up to MAX_NSIZE characters.
+        ' GetPrivateProfileString fills this variable. Its length of spaces sets the room it has,
+        ' up to MAX_NSIZE characters.
         Dim tmpValue As String = Space(MAX_NSIZE)
         Try
             '-----------------------------------------------------
