@@ -72,4 +72,33 @@ Public Class JobRuleTests
         Assert.Equal(2, Directory.GetFiles(target).Length)
     End Sub
 
+    <Fact>
+    Public Sub CopyJobCopiesTheFileToTheConfirmedFolderThroughPowerShell()
+        Dim source As String = Path.Combine(NewFolder(), "it's.exe")
+        File.WriteAllBytes(source, {1, 2, 3, 0, 255})
+        Dim target As String = NewFolder()
+        ' The folders are confirmed; any other dialog (an error shown) is closed, so the test ends.
+        Dim confirm As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler confirm.Tick, Sub()
+                                     For Each shown As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(f) f.Modal).ToList
+                                         shown.DialogResult = If(TypeOf shown Is dlgFolders, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
+                                     Next
+                                 End Sub
+        confirm.Start()
+        Dim copied As Boolean = CBool(CallPrivate(New dlgAdmin, "CopyExeToAppFolder", source, target))
+        confirm.Stop()
+        Assert.True(copied)
+        Assert.Equal(File.ReadAllBytes(source), File.ReadAllBytes(Path.Combine(target, "it's.exe")))
+    End Sub
+
+    <Fact>
+    Public Sub CodeSignerHandsTheFileAndCompanyToTheSignTool()
+        Dim app As String = Path.Combine(NewFolder(), "My App.exe")
+        File.WriteAllText(app, "x")
+        Dim results As String = CStr(CallPrivate(New dlgCodeSign, "RunSigner", "signtool", "sign /fd sha256 /n", "Ann ""Lee"" Co", app))
+        Assert.Contains("Asked to sign: " & app, results)
+        Assert.Contains("(/n): Ann Lee Co", results)
+        Assert.DoesNotContain("Error:", results)
+    End Sub
+
 End Class
