@@ -728,7 +728,7 @@ Friend Class dlgFinancials
             bAry(0) = bAry(0) & txtLoanAmt.Text
             bAry(1) = bAry(1) & txtIntRate.Text
             bAry(2) = bAry(2) & txtYears.Text
-            bAry(3) = bAry(3) & txtMonths.Text
+            bAry(3) = bAry(3) & FormatNumber(_intNumPayments, 0, , , )
             bAry(4) = bAry(4) & FormatCurrency(_dblTotPrincipal + _dblTotInterest, 2, , , )
             bAry(5) = bAry(5) & FormatCurrency(_dblTotInterest, 2, , , )
             bAry(6) = bAry(6) & FormatCurrency(_dblPayment, 2, , , )

@@ -11,6 +11,9 @@ Friend Class dlgMessage
 
     Friend Sub ShowMessage(ByVal userMessage As String, ByVal messageTitle As String, ByVal thisFormName As String)
         Try
+            ' A check run twice by one action (a box's LostFocus, then a button's Click) asks
+            ' again while its message is open: that message is already on screen.
+            If Me.Modal Then Exit Sub
             ' ShowDialog throws if the form is already visible, so it is hidden before being
             ' reused.
             Me.Hide()

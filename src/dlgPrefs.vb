@@ -219,9 +219,7 @@ HandleExit:
                         Dim aResults As String = "Your JellyBean data has been successfully restored from " & aFile & "."
                         Dim aCaption As String = "Restore Complete!"
                         Dim aMove As String = aFolder.TrimEnd("\"c)
-                        aMove &= "_" & Date.Now.ToOADate.ToString.Substring(0, 9) & "\"
-
-                        aMove = aMove.Replace(".", "-")
+                        aMove &= "_" & Date.Now.ToOADate.ToString.Substring(0, 9).Replace(".", "-") & "\"
 
                         ' Save a copy of the current folder
                         My.Computer.FileSystem.CopyDirectory(aFolder, aMove, True)

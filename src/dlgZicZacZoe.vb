@@ -147,8 +147,8 @@ Friend Class dlgZicZacZoe
                     btnTTT8.Enabled = False
             End Select
 
-            ' After O's move the board is checked at once. After X's move the computer answers, if
-            ' it is on, and its move checks the board; otherwise the board is checked at once.
+            ' After each move the board is checked at once. After X's move the computer answers, if
+            ' it is on, unless X's move ended the game.
             If _whichTurn = 1 Then
                 _whichTurn = 2
                 lblTurn.Text = "Player X - Your Turn Now... Player O - You're up next!"
@@ -157,10 +157,10 @@ Friend Class dlgZicZacZoe
                 _whichTurn = 1
                 lblTurn.Text = "Player O - Your Turn Now... Player X - You're up next!"
                 'System Player
-                If _systemIsPlaying = True Then
+                Dim gamesEnded As Integer = _ctrGames + _ctrDraws
+                CheckForWinner()
+                If _systemIsPlaying = True And _ctrGames + _ctrDraws = gamesEnded Then
                     SystemPlayerClick()
-                Else
-                    CheckForWinner()
                 End If
             End If
         Catch ex As Exception

@@ -712,6 +712,14 @@ Friend NotInheritable Class gApp
                 End If
             End If
 
+            ' The product version and the e-mail template also come from Sales Settings if needed.
+            If dRow("Product_Version").ToString.Length = 0 Then
+                dRow("Product_Version") = gPrefs.ReadSetting("SalesSettings", "SalesProductVersion", False)
+            End If
+            If dRow("Email_Template").ToString.Length = 0 Then
+                dRow("Email_Template") = gPrefs.ReadSetting("SalesSettings", "SalesEmailTemplate", False)
+            End If
+
             ' These derived fields are cleared first, so a removed or unparsable Transaction_Date
             ' leaves them blank instead of keeping old values.
             dRow("Transaction_Quarter") = ""

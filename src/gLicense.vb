@@ -110,6 +110,7 @@ Friend NotInheritable Class gLicense
                     msg = "You have " & numOfDays.ToString & " days remaining for evaluating " & appTitle & ". " & productMsg & System.Environment.NewLine & _
                        "Or, if you've already purchased " & appTitle & ", you can enter the License Key displayed on your License Agreement."
                     TrialDaysRemaining = numOfDays
+                    IsEvalVersion = True
                 End If
             End If
 

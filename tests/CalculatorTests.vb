@@ -27,6 +27,38 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub LoanCopyTextHoldsTheTermOfThisLoan()
+        Dim form As New dlgFinancials
+        form.txtLoanAmt.Text = "10000"
+        form.txtIntRate.Text = "6"
+        form.txtYears.Text = "3"
+        CallPrivate(form, "CalculateLoanPayments")
+        Dim copyText As String = CStr(GetType(dlgFinancials).GetField("_textDataLoans", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form))
+        Assert.Contains("Term (Months): 36" & Environment.NewLine, copyText)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyNumberMessageStaysOnScreenWhenLostFocusAndConvertBothCheck()
+        Dim form As New dlgConverter
+        CallPrivate(form, "InitializeConverters")
+        form.cboType.SelectedItem = "Volume"
+        form.cboFrom.SelectedItem = "Cup(s)"
+        form.cboTo.SelectedItem = "Liter(s)"
+        Dim stillShown As Boolean = False
+        Dim convertClick As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler convertClick.Tick, Sub()
+                                          convertClick.Stop()
+                                          CallPrivate(form, "CalculateConversion", Nothing, EventArgs.Empty)
+                                          Dim message As dlgMessage = Windows.Forms.Application.OpenForms.OfType(Of dlgMessage).FirstOrDefault
+                                          stillShown = message IsNot Nothing AndAlso message.Visible
+                                          If message IsNot Nothing Then message.DialogResult = Windows.Forms.DialogResult.OK
+                                      End Sub
+        convertClick.Start()
+        CallPrivate(form, "CalculateConversion", Nothing, EventArgs.Empty)
+        Assert.True(stillShown)
+    End Sub
+
+    <Fact>
     Public Sub ImageIsSavedInTheFormatOfTheTargetExtension()
         Dim folder As String = NewFolder()
         Dim source As String = Path.Combine(folder, "picture.png")
@@ -56,6 +88,19 @@ Public Class CalculatorTests
         CallPrivate(form, "TTTButton_Click", 0)
         CallPrivate(form, "TTTButton_Click", 1)
         Assert.Equal("O", form.btnTTT2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub XsWinningMoveEndsTheGameBeforeTheComputerMovesAndCountsOnce()
+        Dim form As New dlgZicZacZoe
+        form.chkSystem.Checked = True
+        CallPrivate(form, "ClearTicTacToe")
+        For Each square As Integer In {0, 4, 6, 2}
+            CallPrivate(form, "TTTButton_Click", square)
+        Next
+        Assert.StartsWith("Player X Wins!", form.lblRun.Text)
+        Assert.Equal("1", form.txtScore2.Text)
+        Assert.Equal(3, {form.btnTTT1, form.btnTTT3, form.btnTTT5, form.btnTTT7, form.btnTTT8}.Count(Function(b) b.Text = "O"))
     End Sub
 
 End Class

@@ -12,6 +12,8 @@ Public Class JobRuleTests
     <Fact>
     Public Sub SaleByHandGetsFeeNetAndTheSettingsKey()
         gPrefs.SaveSetting("SalesSettings", "SalesKeyGenerator", "JellyBeans")
+        gPrefs.SaveSetting("SalesSettings", "SalesProductVersion", "2.5")
+        gPrefs.SaveSetting("SalesSettings", "SalesEmailTemplate", "Inbox\Key Template.eml")
         Dim sale As DataRow = SalesTable().NewRow
         sale("Product_Name") = "JellyBeans"
         sale("First_Name") = "Ann"
@@ -26,6 +28,8 @@ Public Class JobRuleTests
         Assert.Equal(89.02, CDbl(sale("Net_Order")), 2)
         Assert.True(gLicense.ValidateKeyCode(sale("License_Key").ToString, "JellyBeans"))
         Assert.StartsWith("JellyBeans: Lee, Ann", sale("SalesBeans_ID").ToString)
+        Assert.Equal("2.5", sale("Product_Version").ToString)
+        Assert.Equal("Inbox\Key Template.eml", sale("Email_Template").ToString)
     End Sub
 
     <Fact>
@@ -48,6 +52,14 @@ Public Class JobRuleTests
         File.WriteAllText(target, "x")
         Assert.True(gApp.VerifyFileBeans())
         Assert.Equal("Notes.txt", shortcutName())
+    End Sub
+
+    <Fact>
+    Public Sub FirstStartRunsAsTrial()
+        Dim isTrial, isExpired As Boolean
+        Assert.True(gLicense.ValidateLicense(isTrial, isExpired, "Trial" & Guid.NewGuid.ToString("N"), 30, "", False))
+        Assert.True(isTrial)
+        Assert.False(isExpired)
     End Sub
 
     <Fact>
