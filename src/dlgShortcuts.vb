@@ -836,9 +836,10 @@ Friend Class dlgShortcuts
                     End With
 
                     If strPath.Length > 0 Then
-                        ' The full path shows at the click point for 3000 ms, only when the
-                        ' checkbox is on and the path is not empty.
-                        Me.ToolTip1.Show(strPath, Me.lstRecords, e.X, e.Y, 3000)
+                        ' The full path shows below the click point for 3000 ms, only when the
+                        ' checkbox is on and the path is not empty; under the pointer it would take
+                        ' a double-click's second click.
+                        Me.ToolTip1.Show(strPath, Me.lstRecords, e.X, e.Y + Cursor.Size.Height, 3000)
                     End If
                 End If
 

@@ -174,9 +174,10 @@ Partial Class dlgShortcutsEdit
                         ' Need to remove last '\' to get actual folder name
                         filePath = filePath.TrimEnd("\"c)
                         ' TrimEnd strips every trailing backslash, so "C:\Data\Reports\" becomes
-                        ' "Reports (Folder)". "C:\" becomes "C:", which has no backslash, so the
-                        ' name is "C: (Folder)".
-                        fileName = filePath.Substring(filePath.LastIndexOf("\") + 1) & " (Folder)"
+                        ' "Reports (Folder)", as "/home/ann/Reports\" does: the name is cut at
+                        ' either separator. "C:\" becomes "C:", which has none, so the name is
+                        ' "C: (Folder)".
+                        fileName = filePath.Substring(filePath.LastIndexOfAny({"\"c, "/"c}) + 1) & " (Folder)"
                     Else
                         ' Extract the name of the file - not the path
                         fileName = System.IO.Path.GetFileName(filePath)

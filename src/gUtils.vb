@@ -896,7 +896,7 @@ Friend NotInheritable Class gUtils
                                 ' DeleteFolder, including any .dat or .bmp files inside it.
                                 If Not thisFile.EndsWith(".dat") Then
                                     If Not thisFile.EndsWith(".bmp") Then
-                                        IO.File.Delete(thisFile)
+                                        IO.File.Delete(allFiles(fNumber))
                                     End If
                                 End If
                             End If
@@ -1641,7 +1641,7 @@ Friend NotInheritable Class gUtils
         Try
             ShowProgressBar("Reading Installed Applications...")
             tmpStr = "Applications" + _breakMajor
-            strAry = IO.Directory.GetDirectories(retStr)
+            If IO.Directory.Exists(retStr) Then strAry = IO.Directory.GetDirectories(retStr)
             If strAry IsNot Nothing Then
                 For Each str As String In strAry
                     ' Folders whose file list cannot be read are skipped, so one protected folder

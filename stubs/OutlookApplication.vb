@@ -4,7 +4,8 @@
 ' name is the store's display name, each subfolder is a mail folder, and each message is an .eml
 ' file (From, To, Cc, Subject, Date, Importance headers, then a plain-text or HTML body). A
 ' message's EntryID is its path below the store, so it stays valid in every Application. The
-' explorer's current folder is the store's Inbox, and its Selection is every message in it.
+' explorer's current folder is the store's Inbox, and its Selection is every message in it until the
+' program selects one.
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Text.RegularExpressions

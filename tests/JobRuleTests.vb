@@ -113,4 +113,52 @@ Public Class JobRuleTests
         Assert.DoesNotContain("Error:", results)
     End Sub
 
+    <Fact>
+    Public Sub FolderShortcutIsNamedByItsFolder()
+        Dim folder As String = NewFolder() & "MyFolder"
+        Directory.CreateDirectory(folder)
+        Dim edit As New dlgShortcutsEdit
+        edit.File_Path.Text = folder & "\"
+        CallPrivate(edit, "ShowFileStatus", True)
+        Assert.Equal("MyFolder (Folder)", edit.File_Name.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MyComputerReportListsApplicationsWithoutAnError()
+        Dim report As String = CStr(GetType(gUtils).GetMethod("ReadSystemInfo", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {False, True}))
+        Assert.Contains("Applications", report)
+        Assert.DoesNotContain("Exception", report)
+    End Sub
+
+    <Fact>
+    Public Sub SwitchDataFoldersSwapsBusinessAndDemoDataBothWays()
+        Dim root As String = NewFolder()
+        For Each folder As String In {"_Data", "_Data - Biz", "_Data - Demo"}
+            Directory.CreateDirectory(Path.Combine(root, folder, "Tables"))
+        Next
+        File.WriteAllText(Path.Combine(root, "_Data", "BIZData.txt"), "")
+        File.WriteAllText(Path.Combine(root, "_Data - Demo", "DemoData.txt"), "")
+        Dim database As String = gData.AppLastOpenDatabase
+        gData.AppLastOpenDatabase = root.TrimEnd("/"c) & "\_Data\ixroLix_Data.bdf"
+        Dim messages As New List(Of String)
+        Dim answer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler answer.Tick, Sub()
+                                    For Each shown As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(f) f.Modal).ToList
+                                        If TypeOf shown Is dlgMessage Then messages.Add(CType(shown, dlgMessage).lblMessage.Text)
+                                        shown.DialogResult = If(TypeOf shown Is dlgQuestion, Windows.Forms.DialogResult.Yes, Windows.Forms.DialogResult.OK)
+                                    Next
+                                End Sub
+        answer.Start()
+        CallPrivate(New dlgAdmin, "SwitchDataFolders")
+        Dim demoActive As Boolean = File.Exists(Path.Combine(root, "_Data", "DemoData.txt")) And Not File.Exists(Path.Combine(root, "_Data", "BIZData.txt"))
+        CallPrivate(New dlgAdmin, "SwitchDataFolders")
+        answer.Stop()
+        gData.AppLastOpenDatabase = database
+
+        Assert.True(demoActive)
+        Assert.Equal({"Switch is Complete!", "Switch is Complete!"}, messages)
+        Assert.Equal({"BIZData.txt"}, Directory.GetFiles(Path.Combine(root, "_Data")).Select(Function(f) Path.GetFileName(f)))
+        Assert.Equal(3, Directory.GetDirectories(root).Length)
+    End Sub
+
 End Class

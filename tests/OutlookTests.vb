@@ -48,6 +48,11 @@ Public Class OutlookTests
         Dim id As String = selected.Rows(0)("Outlook_KeyID").ToString
         Assert.Equal(id, gOutlook.SelectedMessageID())
         Assert.True(gOutlook.OpenMailItem(id))
+
+        ' Opened with "Select Message in Outlook When Opened": that message is the selection.
+        Dim opened As String = Path.Combine("Inbox", "Projects", "4.eml")
+        Assert.True(gOutlook.OpenMailItem(opened, True))
+        Assert.Equal(opened, gOutlook.CreateDataTableFromOutlook(False, False, False, False).Rows.Cast(Of DataRow).Single()("Outlook_KeyID"))
     End Sub
 
     <Fact>
