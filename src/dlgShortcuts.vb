@@ -839,7 +839,7 @@ Friend Class dlgShortcuts
                         ' The full path shows below the click point for 3000 ms, only when the
                         ' checkbox is on and the path is not empty; under the pointer it would take
                         ' a double-click's second click.
-                        Me.ToolTip1.Show(strPath, Me.lstRecords, e.X, e.Y + Cursor.Size.Height, 3000)
+                        Me.ToolTip1.Show(strPath, Me.lstRecords, e.X, e.Y + SystemInformation.CursorSize.Height, 3000)
                     End If
                 End If
 
