@@ -554,7 +554,7 @@ Friend Class dlgPrintLabels
             v &= txtLbl3.Text & vbCrLf
             v &= txtLbl4.Text
             'trim end returns
-            v = v.TrimEnd(vbCr)
+            v = v.TrimEnd(vbCr, vbLf)
         Catch ex As Exception
             WriteToLog(ex, False, "")
         End Try

@@ -112,6 +112,11 @@ Friend NotInheritable Class gPrintLabels
         Dim bounds As Rectangle = e.MarginBounds
         Dim cellWidth As Single = CSng(bounds.Width / _columns)
         Dim cellHeight As Single = CSng(bounds.Height / _rows)
+        Dim fontScale As Single = CtrlRTFI.ScalePrinterPage(e.Graphics)
+        Dim labelFont As New Font(_labelFont.FontFamily, _labelFont.SizeInPoints * fontScale, _labelFont.Style)
+        ' Mono's printer also clips a layout rectangle at 0.72 of its place, so there it is not clipped.
+        Dim labelFormat As New StringFormat
+        If fontScale <> 1 Then labelFormat.FormatFlags = StringFormatFlags.NoClip
 
         For position As Integer = 0 To (_columns * _rows) - 1
             If _nextLabel >= _labelTexts.Count Then Exit For
@@ -120,8 +125,9 @@ Friend NotInheritable Class gPrintLabels
             If labelText Is Nothing Then Continue For
             Dim cell As New RectangleF(bounds.Left + (position Mod _columns) * cellWidth + 8,
                                        bounds.Top + (position \ _columns) * cellHeight + 4, cellWidth - 16, cellHeight - 8)
-            e.Graphics.DrawString(labelText, _labelFont, _labelBrush, cell)
+            e.Graphics.DrawString(labelText, labelFont, _labelBrush, cell, labelFormat)
         Next
+        labelFont.Dispose()
         e.HasMorePages = _nextLabel < _labelTexts.Count
     End Sub
 
