@@ -1641,7 +1641,7 @@ Friend NotInheritable Class gUtils
         Try
             ShowProgressBar("Reading Installed Applications...")
             tmpStr = "Applications" + _breakMajor
-            If IO.Directory.Exists(retStr) Then strAry = IO.Directory.GetDirectories(retStr)
+            strAry = If(IO.Directory.Exists(retStr), IO.Directory.GetDirectories(retStr), Nothing)
             If strAry IsNot Nothing Then
                 For Each str As String In strAry
                     ' Folders whose file list cannot be read are skipped, so one protected folder
