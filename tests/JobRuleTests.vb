@@ -90,13 +90,7 @@ Public Class JobRuleTests
         File.WriteAllBytes(source, {1, 2, 3, 0, 255})
         Dim target As String = NewFolder()
         ' The folders are confirmed; any other dialog (an error shown) is closed, so the test ends.
-        Dim confirm As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler confirm.Tick, Sub()
-                                     For Each shown As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(f) f.Modal).ToList
-                                         shown.DialogResult = If(TypeOf shown Is dlgFolders, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
-                                     Next
-                                 End Sub
-        confirm.Start()
+        Dim confirm As Windows.Forms.Timer = AnswerDialogs(Function(shown) If(TypeOf shown Is dlgFolders, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel))
         Dim copied As Boolean = CBool(CallPrivate(New dlgAdmin, "CopyExeToAppFolder", source, target))
         confirm.Stop()
         Assert.True(copied)
@@ -141,14 +135,10 @@ Public Class JobRuleTests
         Dim database As String = gData.AppLastOpenDatabase
         gData.AppLastOpenDatabase = root.TrimEnd("/"c) & "\_Data\ixroLix_Data.bdf"
         Dim messages As New List(Of String)
-        Dim answer As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler answer.Tick, Sub()
-                                    For Each shown As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(f) f.Modal).ToList
-                                        If TypeOf shown Is dlgMessage Then messages.Add(CType(shown, dlgMessage).lblMessage.Text)
-                                        shown.DialogResult = If(TypeOf shown Is dlgQuestion, Windows.Forms.DialogResult.Yes, Windows.Forms.DialogResult.OK)
-                                    Next
-                                End Sub
-        answer.Start()
+        Dim answer As Windows.Forms.Timer = AnswerDialogs(Function(shown)
+                                                              If TypeOf shown Is dlgMessage Then messages.Add(CType(shown, dlgMessage).lblMessage.Text)
+                                                              Return If(TypeOf shown Is dlgQuestion, Windows.Forms.DialogResult.Yes, Windows.Forms.DialogResult.OK)
+                                                          End Function)
         CallPrivate(New dlgAdmin, "SwitchDataFolders")
         Dim demoActive As Boolean = File.Exists(Path.Combine(root, "_Data", "DemoData.txt")) And Not File.Exists(Path.Combine(root, "_Data", "BIZData.txt"))
         CallPrivate(New dlgAdmin, "SwitchDataFolders")

@@ -17,6 +17,20 @@ Public MustInherit Class ProgramTest
         Return target.GetType.GetMethod(methodName, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(target, args)
     End Function
 
+    ''' <summary>
+    ''' Answers every modal dialog the code under test shows, as a person would, until stopped.
+    ''' </summary>
+    Protected Shared Function AnswerDialogs(ByVal answer As Func(Of Windows.Forms.Form, Windows.Forms.DialogResult)) As Windows.Forms.Timer
+        Dim answering As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler answering.Tick, Sub()
+                                       For Each shown As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(f) f.Modal).ToList
+                                           shown.DialogResult = answer(shown)
+                                       Next
+                                   End Sub
+        answering.Start()
+        Return answering
+    End Function
+
     Protected Shared Function NewFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString("N")) & Path.DirectorySeparatorChar
         Directory.CreateDirectory(folder)
