@@ -78,6 +78,7 @@ Friend Class dlgAddressBk
 			If msg.Length > 0 Then
 				dlgMessage.ShowMessage(msg, "Data Error", Me.Name)
 				Me.Close()
+				Exit Try
 			End If
 
 			' Set up the form layout and controls...
