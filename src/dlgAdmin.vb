@@ -312,9 +312,9 @@ Friend Class dlgAdmin
         Dim numID As String = dlgInput.ShowInputBox("Enter the number of Keys to create:", "Create Unique IDs", Me.Name, "50", "")
         Try
             If numID.Length > 0 Then
-                If IsNumeric(numID) Then
+                Dim nbr As Integer
+                If Integer.TryParse(numID, nbr) Then
                     ' Zero or a negative count skips the loop, so no IDs are built.
-                    Dim nbr As Integer = Integer.Parse(numID)
                     Dim i As Integer = 0
                     Dim IDs As String = ""
                     For i = 0 To nbr - 1
@@ -454,6 +454,7 @@ Friend Class dlgAdmin
         Try
             Dim lastFile As String = gPrefs.ReadSetting(_locateKey, "CopySelvizoSrcFile", False)
             srcPath = gUtils.ShowOpenDialog("Choose Selvizo EXE File", "*.exe", lastFile, False)
+            If srcPath.Length = 0 Then Exit Sub
             If srcPath.Length > 0 Then
                 If Not File.Exists(srcPath) Then
                     dlgMessage.ShowMessage("Source Path: " & srcPath & " Not FOUND", "No Source", Me.Name)
@@ -510,7 +511,9 @@ Friend Class dlgAdmin
             procCmd.StartInfo.RedirectStandardError = True
             procCmd.StartInfo.UseShellExecute = False
             procCmd.StartInfo.CreateNoWindow = True
-            procCmd = Process.Start(procCmd.StartInfo)
+            Dim startInfo As ProcessStartInfo = procCmd.StartInfo
+            procCmd.Dispose()
+            procCmd = Process.Start(startInfo)
             procCmd.WaitForExit()
 
             outMsg = procCmd.StandardOutput.ReadToEnd
@@ -535,6 +538,8 @@ Friend Class dlgAdmin
             End If
         Catch ex As Exception
             gLogs.WriteToLog(ex, True, "")
+        Finally
+            If procCmd IsNot Nothing Then procCmd.Dispose()
         End Try
 
         Return bOK
