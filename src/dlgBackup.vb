@@ -59,6 +59,7 @@ Friend Class dlgBackup
             If err.Length > 0 Then
                 dlgMessage.ShowMessage(err, "Data Error", Me.Name)
                 Me.Close()
+                Exit Sub
             End If
 
             DoubleBuffered = True
@@ -221,6 +222,8 @@ Friend Class dlgBackup
                     Project_Name.Text = _lastProject
                     AddEditRow(False, True, False)
                     Project_Name.Text = s
+                Else
+                    _isChanged = False
                 End If
             End If
         Catch ex As Exception
@@ -250,7 +253,7 @@ Friend Class dlgBackup
 
                 If newName.Length > 0 Then
                     If newName <> currentName Then
-                        If Not IsProjectDuplicate(newName, True) Then
+                        If newName.ToLower = currentName.ToLower OrElse Not IsProjectDuplicate(newName, True) Then
                             Dim pos As Integer = FindRecordByName(currentName)
 
                             If pos > -1 Then
@@ -400,7 +403,7 @@ Friend Class dlgBackup
                                     Project_Name.Items.Remove(projectName)
                                     lstSync.Items.Clear()
 
-                                    _dtTbl.Rows(rowIDx).Delete()
+                                    _dtTbl.Rows.RemoveAt(rowIDx)
 
                                     ' Item 0 is the empty placeholder, and being sorted it stays
                                     ' first. So after a delete, the first project name in sorted
@@ -492,14 +495,14 @@ Friend Class dlgBackup
 
                             _dtTbl.Rows(rowIDx).EndEdit()
                         End If
+
+                        _isChanged = False
+                        _lastProject = projectName
+
+                        Project_Name.Text = projectName
+
+                        EnableSyncButtons()
                     End If
-
-                    _isChanged = False
-                    _lastProject = projectName
-
-                    Project_Name.Text = projectName
-
-                    EnableSyncButtons()
                 End If
             End If
 
@@ -592,7 +595,7 @@ Friend Class dlgBackup
 
                                     If newItem.StartsWith("X=") Then
                                         itemToCheck = True
-                                        newItem = newItem.Replace("X=", "")
+                                        newItem = newItem.Substring(2)
                                     End If
 
                                     ' A line that repeats an earlier one is dropped. CheckedItems
@@ -987,7 +990,7 @@ Friend Class dlgBackup
                                             Loop
 
                                             newTargFile = newTargFile + 1
-                                        Else
+                                        ElseIf System.IO.File.Exists(targFile) Then
                                             Dim srcStamp As DateTime = System.IO.File.GetLastWriteTime(srcFiles(j))
                                             Dim targStamp As DateTime = System.IO.File.GetLastWriteTime(targFile)
 
@@ -1192,9 +1195,16 @@ Friend Class dlgBackup
                     If idx > 0 Then
                         curVal = .Items(idx).ToString
                         prevVal = .Items(idx - 1).ToString
+                        ' The check states are read before the swap: a list may keep a line's
+                        ' check with its index or with its text.
+                        Dim curChecked As Boolean = .GetItemChecked(idx)
+                        Dim prevChecked As Boolean = .GetItemChecked(idx - 1)
 
                         .Items(idx) = prevVal
                         .Items(idx - 1) = curVal
+
+                        .SetItemChecked(idx, prevChecked)
+                        .SetItemChecked(idx - 1, curChecked)
 
                         .SelectedIndex = idx - 1
                     End If
@@ -1202,9 +1212,16 @@ Friend Class dlgBackup
                     If idx < .Items.Count - 1 Then
                         curVal = .Items(idx).ToString
                         prevVal = .Items(idx + 1).ToString
+                        ' The check states are read before the swap: a list may keep a line's
+                        ' check with its index or with its text.
+                        Dim curChecked As Boolean = .GetItemChecked(idx)
+                        Dim prevChecked As Boolean = .GetItemChecked(idx + 1)
 
                         .Items(idx) = prevVal
                         .Items(idx + 1) = curVal
+
+                        .SetItemChecked(idx, prevChecked)
+                        .SetItemChecked(idx + 1, curChecked)
 
                         .SelectedIndex = idx + 1
                     End If
