@@ -92,7 +92,7 @@ Partial Friend Class dlgCodeSign
         gPrefs.SaveSetting(_locateKey, "SignToolLastApp", Me.txtFileToSign.Text, False)
 
         'Clear the clipboard
-        Clipboard.SetText("")
+        Clipboard.Clear()
     End Sub
 
     Private Sub btnDefaults_Click(sender As Object, e As EventArgs) Handles btnDefaults.Click
@@ -208,10 +208,11 @@ Partial Friend Class dlgCodeSign
             p.StartInfo.UseShellExecute = False
             p.StartInfo.CreateNoWindow = True
             p = Process.Start(p.StartInfo)
-            p.WaitForExit()
+            Dim errTask As Threading.Tasks.Task(Of String) = p.StandardError.ReadToEndAsync()
 
             strInfo = p.StandardOutput.ReadToEnd()
-            strErr = p.StandardError.ReadToEnd()
+            p.WaitForExit()
+            strErr = errTask.Result
 
             If strInfo.Length > 0 Then strOut = strInfo
             ' Standard error is added after standard output under an "Error:" heading. If there is
@@ -222,6 +223,8 @@ Partial Friend Class dlgCodeSign
             ' A failure to start or read the tool is returned as text, so it shows in the results
             ' box rather than going to the log.
             strOut = ex.ToString
+        Finally
+            If p IsNot Nothing Then p.Dispose()
         End Try
 
         strResults = strOut
