@@ -45,6 +45,11 @@ Friend Class dlgInput
                         .ScrollBars = ScrollBars.Vertical
                         .Height = 72
                     End With
+                Case Else
+                    With txtValue
+                        .Multiline = False
+                        .ScrollBars = ScrollBars.None
+                    End With
 
             End Select
 
@@ -70,7 +75,7 @@ Friend Class dlgInput
 
     Private Sub txtValue_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtValue.KeyUp
         On Error Resume Next
-        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Return) Then
+        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Return) AndAlso Not (e.Control AndAlso txtValue.Multiline) Then
             If ValidateInput() Then
                 DialogResult = DialogResult.OK
             End If
@@ -117,7 +122,7 @@ Friend Class dlgInput
             '*** Return if correct type ***
             Select Case _valueDataType
                 Case gData.FLDTYPE_BIGINT, gData.FLDTYPE_INT, gData.FLDTYPE_NUMERIC
-                    If Not IsNumeric(txtValue.Text) Then
+                    If Not IsNumeric(txtValue.Text) OrElse (_valueDataType <> gData.FLDTYPE_NUMERIC AndAlso Not Long.TryParse(txtValue.Text, Nothing)) Then
                         My.Forms.dlgMessage.ShowMessage("Please enter a Number value.", "Invalid Type", _locateKey)
                         txtValue.Select()
                         Exit Function
