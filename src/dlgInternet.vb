@@ -131,6 +131,8 @@ Friend Class dlgInternet
                 Clipboard.Clear()
             End If
         End If
+        _myTimer.Stop()
+        _myTimer.Dispose()
         _myTimer = Nothing
         gUtils.LocateMeSave(Me, "")
     End Sub
@@ -351,8 +353,9 @@ Friend Class dlgInternet
         Try
             strText = CurrentInformation()
             If (strText.Length > 0) Then
-                Dim fnt As Font = New Font("Courier New", 9, FontStyle.Regular)
-                gPrintText.PrintText(strText, fnt, False, "", strPrinter, 0, 0)
+                Using fnt As Font = New Font("Courier New", 9, FontStyle.Regular)
+                    gPrintText.PrintText(strText, fnt, False, "", strPrinter, 0, 0)
+                End Using
             End If
         Catch ex As Exception
             gLogs.WriteToLog(ex, True, "")
@@ -558,14 +561,14 @@ Friend Class dlgInternet
                                 strPwd = gPrefs.UnencryptText(strPwd)
                             End If
                             ' Opening a site also puts the password on the clipboard for pasting.
-                            ' Only the Copy Pwd path records _lastPwd and beeps, and _lastPwd is
-                            ' what the timer and the closing handler compare against.
+                            ' Both paths record _lastPwd, which is what the timer and the closing
+                            ' handler compare against. Only the Copy Pwd path beeps.
                             If (isOpening Or copyPwdToClipboard) Then
                                 If (strPwd.Length > 0) Then
                                     _myTimer.Enabled = True
                                     Clipboard.SetText(strPwd)
+                                    _lastPwd = strPwd
                                     If (copyPwdToClipboard) Then
-                                        _lastPwd = strPwd
                                         Beep()
                                     End If
                                 End If
@@ -670,7 +673,7 @@ Friend Class dlgInternet
         Try
             If (_dtTbl IsNot Nothing) Then
                 For intCnt = 0 To _dtTbl.Rows.Count - 1
-                    If (_dtTbl.Rows(intCnt).Item(_navField).ToString = linkName) Then
+                    If (_dtTbl.Rows(intCnt).RowState <> DataRowState.Deleted AndAlso _dtTbl.Rows(intCnt).Item(_navField).ToString = linkName) Then
                         intIdx = intCnt
                         Exit For
                     End If
