@@ -165,7 +165,8 @@ Friend Class dlgInternetEdit
             End If
 
         Catch ex As Exception
-            gLogs.WriteToLog(ex, True, "")
+            gLogs.WriteToLog(ex, False, "")
+            Throw
         End Try
     End Sub
 
@@ -197,7 +198,8 @@ Friend Class dlgInternetEdit
             dRow.EndEdit()
 
         Catch ex As Exception
-            gLogs.WriteToLog(ex, True, "")
+            gLogs.WriteToLog(ex, False, "")
+            Throw
         End Try
     End Sub
 
