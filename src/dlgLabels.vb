@@ -78,6 +78,7 @@ Friend Class dlgLabels
             If strError.Length > 0 Then
                 dlgMessage.ShowMessage(strError, "Data Error", Name)
                 Me.Close()
+                Exit Sub
             End If
 
             ' BackColor matches TransparencyKey, so every pixel painted in that grey is
@@ -425,8 +426,9 @@ Friend Class dlgLabels
             If strPrintText.Length > 0 Then
                 ' Courier New is monospaced, so every character of the text report takes the same
                 ' width.
-                Dim prtFont As New Font("Courier New", 9, FontStyle.Regular)
-                gPrintText.PrintText(strPrintText, prtFont, False, "", strPrinterName, 0, 0)
+                Using prtFont As New Font("Courier New", 9, FontStyle.Regular)
+                    gPrintText.PrintText(strPrintText, prtFont, False, "", strPrinterName, 0, 0)
+                End Using
             End If
 
         Catch ex As Exception
@@ -799,7 +801,7 @@ Friend Class dlgLabels
                                 If intResult > 0 Then
                                     'remove the item from the listbox and from the in-memory data
                                     lstRecords.Items.Remove(strName)
-                                    _dtTbl.Rows(intRow).Delete()
+                                    _dtTbl.Rows.RemoveAt(intRow)
                                     If _navList.Contains(strName) Then
                                         _navList.Remove(strName)
                                     End If
