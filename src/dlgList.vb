@@ -46,9 +46,9 @@ Friend Class dlgList
                 End If
                 If currentItm.Length > 0 Then
                     For intPos = 0 To .Items.Count - 1
-                        ' Matches by substring, not equality, and takes the first hit in list
-                        ' order, so "Red" selects "Dark Red" if it comes before "Red".
-                        If .Items(intPos).ToString.Contains(currentItm) Then
+                        ' Matches by equality and takes the first hit in list order, so "Red"
+                        ' selects "Red" even if "Dark Red" comes before it.
+                        If .Items(intPos).ToString = currentItm Then
                             .SelectedItem = .Items(intPos)
                             gUtils.ListboxEnsureVisible(Me.lstOpts, .SelectedIndex)
                             Exit For
