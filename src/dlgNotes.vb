@@ -116,7 +116,7 @@ Friend Class dlgNotes
                     If Not .Items.Contains(vVals(2)) Then .Items.Add(vVals(2))
                     .Text = vVals(2)
                 Else
-                    .Text = CStr(Me.txtNotes.Font.Style)
+                    .Text = Me.txtNotes.Font.Style.ToString
                 End If
 
             End With
@@ -150,6 +150,7 @@ Friend Class dlgNotes
         Finally
             Erase vVals
             Erase ffArray
+            iFontFams.Dispose()
             iFontFams = Nothing
         End Try
 
@@ -296,7 +297,12 @@ Friend Class dlgNotes
             If sSave.Length > 0 Then
                 ' Appends to an existing file or creates it; nothing separates this text from what
                 ' the file already holds.
+                Err.Clear()
                 File.AppendAllText(sSave, Me.txtNotes.Text)
+                If Err.Number <> 0 Then
+                    gLogs.WriteToLog(Err.GetException(), True, "")
+                    Exit Sub
+                End If
                 gPrefs.SaveSetting(Me._locateKey, "LastTextFile", sSave, False)
             End If
 
