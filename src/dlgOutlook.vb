@@ -701,6 +701,8 @@ Friend Class dlgOutlook
                 SaveSetting(_sectionKey, "LastSearchTextGrid", sText, False)
             End If
         Catch ex As Exception
+            WriteErrorLog(ex.Message, ex.ToString, False)
+            ShowProgressBar(False)
         End Try
     End Sub
     Private Function CopyEmailsToClipboard() As String
@@ -797,8 +799,9 @@ Friend Class dlgOutlook
                     sList = sCriteria & sList
                 End If
                 ' A fixed-width font keeps the = rules the same width as the header text.
-                Dim ftr As New Font("Courier New", 9, FontStyle.Regular)
-                Call PrintText(sList, ftr, False, "", sFileName, 0, 0)
+                Using ftr As New Font("Courier New", 9, FontStyle.Regular)
+                    Call PrintText(sList, ftr, False, "", sFileName, 0, 0)
+                End Using
             End If
         Catch ex As Exception
             WriteToLog(ex, True, "")
