@@ -216,8 +216,8 @@ Friend Class dlgPDFMerger
                 Dim sSaveTo As String = ShowSaveDialog("Save File As...", "*.pdf", sPath, sFile, True, "")
 
                 If sSaveTo.Length > 0 Then
-                  ' File.Copy does not overwrite, so an existing target throws and is only logged.
-                  File.Copy(sPath, sSaveTo)
+                  ' File.Copy overwrites an existing target, which the save dialog has already confirmed.
+                  File.Copy(sPath, sSaveTo, True)
                 End If
               End If
 
