@@ -25,6 +25,8 @@ Friend Class dlgPrintPreview
     Private _useMailBox As Boolean = False
     Private _isRichTextDocument As Boolean = True
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     ''' <summary>
     ''' attachAsWordDoc is True for a Word document and False for RTF.
     ''' </summary>
@@ -259,7 +261,9 @@ Friend Class dlgPrintPreview
                     myImg = .Images(iconName)
                     Bit = CType(myImg, Bitmap)
                     Hicon = Bit.GetHicon
-                    myIcon = Icon.FromHandle(Hicon)
+                    myIcon = CType(Icon.FromHandle(Hicon).Clone(), Icon)
+                    ' Under Mono the handle is its own bitmap, not a user32 icon.
+                    If Type.GetType("Mono.Runtime") Is Nothing Then DestroyIcon(Hicon)
                 End If
             End With
         Catch ex As Exception
@@ -380,7 +384,7 @@ Friend Class dlgPrintPreview
             If _isRichTextDocument Then
                 mnuEmailDoc.Show(myToolbar, btnEmail.Bounds.Left, btnEmail.Bounds.Bottom)
             Else
-                RaiseEvent SendEmail(False)
+                RaiseEvent SendEmail(True)
             End If
         Catch ex As Exception
             Call gLogs.WriteToLog(ex, True, "")
