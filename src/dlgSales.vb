@@ -75,6 +75,7 @@ Friend Class dlgSales
             If errMsg.Length > 0 Then
                 dlgMessage.ShowMessage(errMsg, "Data Error", Me.Name)
                 Me.Close()
+                Exit Sub
             End If
             ' Setting Formatting
             Me.DoubleBuffered = True
@@ -371,8 +372,9 @@ Friend Class dlgSales
         Try
             tmpVal = CurrentInformation()
             If tmpVal.Length > 0 Then
-                Dim printFont As New Font("Courier New", 9, FontStyle.Regular)
-                gPrintText.PrintText(tmpVal, printFont, False, "", hdrVal)
+                Using printFont As New Font("Courier New", 9, FontStyle.Regular)
+                    gPrintText.PrintText(tmpVal, printFont, False, "", hdrVal)
+                End Using
             End If
         Catch ex As Exception
             gLogs.WriteToLog(ex)
@@ -477,7 +479,7 @@ Friend Class dlgSales
                                 Dim delCnt = gData.BDFDeleteByQueryOrKey(_connString, _tblName, "", tmpVal)
                                 If delCnt > 0 Then
                                     lstRecords.Items.Remove(lbName)
-                                    _dtTbl.Rows(recNo).Delete()
+                                    _dtTbl.Rows.RemoveAt(recNo)
                                     If _navList.Contains(lbName) Then
                                         _navList.Remove(lbName)
                                     End If
@@ -839,6 +841,7 @@ Friend Class dlgSales
 
     Private Sub ShowTimerStatus(runTimer As Boolean)
         On Error Resume Next
+        If runTimer Then _myTimer.Interval = (60000 * CInt(txtTimer.Text))
         _myTimer.Enabled = runTimer
         txtTimer.Enabled = Not runTimer
         cboFilter.Enabled = Not runTimer
