@@ -387,7 +387,8 @@ Friend Class dlgSalesEdit
             dRow.EndEdit()
 
         Catch ex As Exception
-            gLogs.WriteToLog(ex, True, "")
+            gLogs.WriteToLog(ex, False, "")
+            Throw
 
         End Try
     End Sub
