@@ -89,6 +89,7 @@ Friend Class dlgShortcuts
             If strTmp.Length > 0 Then
                 dlgMessage.ShowMessage(strTmp, "Data Error", Me.Name) 'Leave this message on the screen
                 Me.Close()
+                Exit Sub
             End If
 
             'Remove header
@@ -414,8 +415,9 @@ Friend Class dlgShortcuts
             'POPULATE Data field for printing
             strData = CurrentInformation()
             If strData.Length > 0 Then
-                Dim f As Font = New Font("Courier New", 9, FontStyle.Regular)
-                gPrintText.PrintText(strData, f, False, "", strBarCodeText, 0, 0)
+                Using f As Font = New Font("Courier New", 9, FontStyle.Regular)
+                    gPrintText.PrintText(strData, f, False, "", strBarCodeText, 0, 0)
+                End Using
             End If
 
         Catch ex As System.Exception
@@ -587,7 +589,7 @@ Friend Class dlgShortcuts
                                 Dim intOK As Integer = gData.BDFDeleteByQueryOrKey(_connString, _tblName, "", strKey, False)
                                 If intOK > 0 Then
                                     lstRecords.Items.Remove(strTmp)
-                                    _dtTbl.Rows(intRow).Delete()
+                                    _dtTbl.Rows.RemoveAt(intRow)
 
                                     If _navList.Contains(strTmp) Then _navList.Remove(strTmp)
                                 End If
