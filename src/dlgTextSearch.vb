@@ -1022,7 +1022,7 @@ Friend Class dlgTextSearch
         End If
 
         If lineBreak.Length > 0 Then
-          allLines = sectionText.Split(CChar(lineBreak))
+          allLines = sectionText.Split(New String() {lineBreak}, StringSplitOptions.None)
         Else
           ReDim allLines(0)
           allLines(0) = sectionText
