@@ -7,6 +7,7 @@ Friend NotInheritable Class gFileZip
         Dim tempDirectory As String = gUtils.GetTempDirectory()
         Dim tempDirName As String = gUtils.CreateUniqueID()
         Dim isOK = True
+        Dim tempCreated = False
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         System.Windows.Forms.Cursor.Show()
@@ -25,6 +26,7 @@ Friend NotInheritable Class gFileZip
                 ' This uses the first 10 characters of the unique ID. A shorter ID throws, and the
                 ' error is logged and False is returned.
                 tempDirectory += tempDirName.Substring(0, 10) & "\"
+                tempCreated = True
                 If Not Directory.Exists(tempDirectory) Then Directory.CreateDirectory(tempDirectory)
                 If Directory.Exists(tempDirectory) Then
                     Dim fileName As String = System.IO.Path.GetFileName(filePath)
@@ -49,6 +51,7 @@ Friend NotInheritable Class gFileZip
             isOK = False
             gLogs.WriteToLog(ex, True, "CompressFile:" & vbCrLf & "FILE: " & filePath & vbCrLf & "TARGET: " & targetFilePath & vbCrLf & ex.Message & vbCrLf & ex.ToString())
         Finally
+            If tempCreated Then DeleteTempFolder(tempDirectory)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         End Try
 
@@ -90,6 +93,7 @@ Friend NotInheritable Class gFileZip
             isOK = False
             gLogs.WriteToLog(ex, True, "UncompressFile:" & vbCrLf & "ZIPFILE: " & sourceZipFile & vbCrLf & "TARGET: " & targetFilePath & vbCrLf & ex.Message & vbCrLf & ex.ToString())
         Finally
+            DeleteTempFolder(tempFolderPath)
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         End Try
 
@@ -146,4 +150,11 @@ Friend NotInheritable Class gFileZip
 
         Return isOK
     End Function
+
+    Private Shared Sub DeleteTempFolder(folderPath As String)
+        Try
+            If Not String.IsNullOrEmpty(folderPath) AndAlso Directory.Exists(folderPath) Then Directory.Delete(folderPath, True)
+        Catch
+        End Try
+    End Sub
 End Class
