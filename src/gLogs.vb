@@ -182,6 +182,8 @@ Friend NotInheritable Class gLogs
       End If
     Catch ex As Exception
       WriteToLog(ex, True)
+    Finally
+      prs.Dispose()
     End Try
   End Sub
 End Class
