@@ -301,6 +301,7 @@ Friend NotInheritable Class gOutlook
 																Loop
 															End If
 															folders4 = Nothing
+															If MailFolder IsNot Nothing Then Exit Do
 
 															kCount += 1
 														Loop
@@ -741,8 +742,8 @@ Friend NotInheritable Class gOutlook
 									aryText(x).StartsWith(senderName) Or aryText(x).StartsWith("<http://>") Then
 								aryText(x) = aryText(x).Replace("<http://>", "").Trim
 								Dim tmp As String = aryText(x) & vbNewLine
-								If bArray(aryIndex).Length > 0 And bArray(aryIndex) <> vbNewLine And _
-										Not bArray(aryIndex).EndsWith(vbNewLine & vbNewLine) Then _
+								If aryIndex >= 0 AndAlso (bArray(aryIndex).Length > 0 And bArray(aryIndex) <> vbNewLine And _
+										Not bArray(aryIndex).EndsWith(vbNewLine & vbNewLine)) Then _
 									tmp = tempFlag & tmp
 								aryIndex += 1
 								ReDim Preserve bArray(aryIndex)
@@ -963,7 +964,7 @@ Friend NotInheritable Class gOutlook
 								If fName IsNot Nothing Then
 									' Names starting with "{" are left out along with the skipped
 									' folders.
-									If Not _skipFolders.Contains(fName.ToLower) And _
+									If Not _skipFolders.Contains("|" & fName.ToLower & "|") And _
 											Not fName.StartsWith("{") Then
 										' Each entry is the indent, the folder path below the
 										' store root, 200 spaces, then the store name. For
@@ -981,7 +982,7 @@ Friend NotInheritable Class gOutlook
 												For loopCount2 = 1 To folders2.Count
 													Dim gName As String = folders2(loopCount2).Name
 													If gName IsNot Nothing Then
-														If Not _skipFolders.Contains(gName.ToLower) And _
+														If Not _skipFolders.Contains("|" & gName.ToLower & "|") And _
 																Not gName.StartsWith("{") Then
 															FolderList.Add(_folderIndent & _
 																	fName & "\" & gName & Space(200) & acctName)
@@ -993,7 +994,7 @@ Friend NotInheritable Class gOutlook
 																	For loopCount3 = 1 To folders3.Count
 																		Dim hName As String = folders3(loopCount3).Name
 																		If hName IsNot Nothing Then
-																			If Not _skipFolders.Contains(hName.ToLower) And _
+																			If Not _skipFolders.Contains("|" & hName.ToLower & "|") And _
 																					Not hName.StartsWith("{") Then
 																				FolderList.Add(_folderIndent & _
 																						fName & "\" & gName & "\" & hName & Space(200) & acctName)
@@ -1005,7 +1006,7 @@ Friend NotInheritable Class gOutlook
 																						For loopCount4 = 1 To folders4.Count
 																							Dim iName As String = folders4(loopCount4).Name
 																							If iName IsNot Nothing Then
-																								If Not _skipFolders.Contains(iName.ToLower) And _
+																								If Not _skipFolders.Contains("|" & iName.ToLower & "|") And _
 																										Not iName.StartsWith("{") Then
 																									FolderList.Add(_folderIndent & _
 																											fName & "\" & gName & "\" & hName & "\" & iName & Space(200) & acctName)
@@ -1073,6 +1074,7 @@ Friend NotInheritable Class gOutlook
 				If mailFolder.Items.Count > 0 Then
 					' Outlook collections are 1-based. This walks from the last item to the first.
 					For iCount2 = mailFolder.Items.Count To 1 Step -1
+						Try
 						CurrItem = mailFolder.Items(iCount2)
 						If CurrItem.Class = Outlook.OlObjectClass.olMail Then
 							Dim allowThis As Boolean = True
@@ -1112,9 +1114,9 @@ Friend NotInheritable Class gOutlook
 									Case "2" : msgImp = "High"
 									Case Else : msgImp = "Normal"
 								End Select
-								' The comparison is case-sensitive, so the filter must be "Low",
-								' "Normal" or "High".
-								If msgImp <> emailImportance Then allowThis = False
+								' The comparison ignores case, so the filter may be "low",
+								' "normal" or "high" in any case.
+								If msgImp.ToLower <> emailImportance.ToLower Then allowThis = False
 							End If
 
 							If allowThis And emailIsRead.Length > 0 Then
@@ -1158,6 +1160,9 @@ Friend NotInheritable Class gOutlook
 								End If
 							End If
 						End If
+						Catch itemEx As Exception
+							gLogs.WriteToLog(itemEx, False, "")
+						End Try
 					Next
 				End If
 			End If
