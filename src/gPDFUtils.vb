@@ -10,11 +10,12 @@ Friend NotInheritable Class gPDFUtils
     ''' <returns>True or false based on success</returns>
     Friend Shared Function CombineFiles(ByVal fileList As ArrayList, ByVal outputFile As String) As Boolean
         Dim result As Boolean = False
+        Dim x As Stream = Nothing
         Try
             If File.Exists(outputFile) Then
                 File.Delete(outputFile)
             End If
-            Dim x As Stream = New FileStream(outputFile, FileMode.Create, FileAccess.Write)
+            x = New FileStream(outputFile, FileMode.Create, FileAccess.Write)
             Dim t As New PdfSplitterMerger(x)
             For Each s As String In fileList
                 If s.ToLower.EndsWith(".pdf") Then
@@ -29,6 +30,8 @@ Friend NotInheritable Class gPDFUtils
         Catch ex As Exception
             result = False
             gLogs.WriteErrorLog("CombineFiles: " & vbNewLine & ex.Message, ex.ToString, True)
+        Finally
+            If x IsNot Nothing Then x.Close()
         End Try
         Return result
     End Function
@@ -58,7 +61,10 @@ Friend Class ProjectPart
                         Dim left As Integer = Integer.Parse(s.Split("-"c)(0))
                         Dim right As Integer = Integer.Parse(s.Split("-"c)(1))
                         If left > right Then
-                            Return New Integer(0) {}
+                            While left >= right
+                                pagesArr.Add(left - 1)
+                                left -= 1
+                            End While
                         Else
                             While left <= right
                                 pagesArr.Add(left - 1)
@@ -83,9 +89,11 @@ Friend Class ProjectPart
     Friend Sub Load(ByVal path As String)
         Try
             pathEx = path
-            Dim f As New PdfFile(File.OpenRead(path))
-            f.Load()
-            MaxPage = f.PageCount
+            Using fs As Stream = File.OpenRead(path)
+                Dim f As New PdfFile(fs)
+                f.Load()
+                MaxPage = f.PageCount
+            End Using
         Catch ex As Exception
             gLogs.WriteToLog(ex, True, "")
         End Try
