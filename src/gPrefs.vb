@@ -301,7 +301,7 @@ Friend NotInheritable Class gPrefs
         Try
             Dim returnCode As Integer = WritePrivateProfileString(section, keyValue, valueToSave, configFilePath)
 
-            If returnCode < 0 Then
+            If returnCode = 0 Then
                 dlgMessage.ShowMessage("An error occurred trying to write to the configuration file called '" & configFilePath & "'.", "Error", "fMain")
                 success = False
             End If
