@@ -29,12 +29,14 @@ Friend NotInheritable Class gPrintText
                 ' Plain text is passed through a RichTextBox so it gets the chosen font and colour
                 ' as RTF. Arial 9 is used when no font is given.
                 Dim rtfBuffer As New RichTextBox
+                Dim defaultFont As Font = Nothing
                 With rtfBuffer
                     .ForeColor = tColor
                     If textFont IsNot Nothing Then
                         .Font = textFont
                     Else
-                        .Font = New Font("Arial", 9, FontStyle.Regular)
+                        defaultFont = New Font("Arial", 9, FontStyle.Regular)
+                        .Font = defaultFont
                     End If
                     Dim newText As String = textData
                     ' ===============================================
@@ -54,12 +56,15 @@ Friend NotInheritable Class gPrintText
                         RTFtext = .Rtf
                     End If
                 End With
+                rtfBuffer.Dispose()
                 rtfBuffer = Nothing
+                If defaultFont IsNot Nothing Then defaultFont.Dispose()
             Else
                 ' ===================================================
                 'Text already formated in RTF format
                 ' ===================================================
                 RTFtext = textData
+                UpdateRTFDocumentDatesOnly(RTFtext)
             End If
             ' An empty RTF string means there is nothing to print, so no preview opens.
             If RTFtext.Length > 0 Then
