@@ -144,7 +144,7 @@ Friend Class dlgSalesSettings
         ' Stored as "1" or "0" to match what ReadSettings tests.
         gPrefs.SaveSetting(_sectionKey, "SalesAutoSendKeys", strSetting, False)
 
-        Clipboard.SetText("")
+        Clipboard.Clear()
 
     End Sub
 
