@@ -423,8 +423,9 @@ Friend Class dlgAddressBk
 			str = CurrentInformation()
 
 			If str.Length > 0 Then
-				Dim printFont As New Font("Courier New", 9, FontStyle.Regular)
-				gPrintText.PrintText(str, printFont, False, "", footer, 0, 0)
+				Using printFont As New Font("Courier New", 9, FontStyle.Regular)
+					gPrintText.PrintText(str, printFont, False, "", footer, 0, 0)
+				End Using
 			End If
 		Catch ex As Exception
 			gLogs.WriteToLog(ex, True, "")

@@ -321,8 +321,9 @@ Friend Class dlgConverter
             If strInfo.Length > 0 Then
                 ' A fixed-width font keeps the right-aligned labels from CurrentInformation lined
                 ' up on paper.
-                Dim R As New System.Drawing.Font("Courier New", 9, FontStyle.Regular)
-                Call gPrintText.PrintText(strInfo, R, False, "", strTitle, 0, 0)
+                Using R As New System.Drawing.Font("Courier New", 9, FontStyle.Regular)
+                    Call gPrintText.PrintText(strInfo, R, False, "", strTitle, 0, 0)
+                End Using
             End If
         Catch ex As Exception
             gLogs.WriteToLog(ex, True, "")

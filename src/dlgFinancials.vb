@@ -431,8 +431,9 @@ Friend Class dlgFinancials
             End Select
             If data.Length > 0 Then
                 ' A monospaced font keeps the space-padded columns aligned on paper.
-                Dim f As Font = New Font("Courier New", 9, FontStyle.Regular)
-                gPrintText.PrintText(data, f, False, "", rptTitle, 0, 0)
+                Using f As Font = New Font("Courier New", 9, FontStyle.Regular)
+                    gPrintText.PrintText(data, f, False, "", rptTitle, 0, 0)
+                End Using
             End If
         Catch ex As System.Exception
             gLogs.WriteToLog(ex, True, "")

@@ -1332,9 +1332,9 @@ Friend Class dlgTextSearch
           Dim hdrData As String = ConcatenateSearchCriteria()
 
           allData = hdrData & allData
-          Dim printFont As New Font("Courier New", 9, FontStyle.Regular)
-
-          gPrintText.PrintText(allData, printFont, False, "", docTitle, 0, 0)
+          Using printFont As New Font("Courier New", 9, FontStyle.Regular)
+            gPrintText.PrintText(allData, printFont, False, "", docTitle, 0, 0)
+          End Using
         End If
 
       Catch ex As Exception
