@@ -125,6 +125,29 @@ Public Class JobRuleTests
     End Sub
 
     <Fact>
+    Public Sub BackupSyncsTheCheckedPairAndCopiesNoNewFilesWhenThatIsOff()
+        Dim source As String = NewFolder(), target As String = NewFolder(), other As String = NewFolder()
+        File.WriteAllText(source & "new.txt", "new")
+        File.WriteAllText(target & "old.txt", "old")
+        File.SetLastWriteTime(target & "old.txt", Date.Now.AddDays(-1))
+        File.WriteAllText(source & "old.txt", "newer")
+        Dim backup As New dlgBackup
+        backup.Source_to_Target.Checked = True
+        backup.Copy_New_Files.Checked = False
+        backup.lstSync.Items.Add(other & "  <<-->>  " & other, False)
+        backup.lstSync.Items.Add(source & "  <<-->>  " & target, True)
+        backup.lstSync.SelectedIndex = 1
+        CallPrivate(backup, "MoveItemUpOrDown", True)
+        Assert.Equal({source & "  <<-->>  " & target}, backup.lstSync.CheckedItems.Cast(Of String))
+
+        Dim answer As Windows.Forms.Timer = AnswerDialogs(Function(shown) Windows.Forms.DialogResult.OK)
+        CallPrivate(backup, "RunSyncFolders")
+        answer.Stop()
+        Assert.Equal("newer", File.ReadAllText(target & "old.txt"))
+        Assert.False(File.Exists(target & "new.txt"))
+    End Sub
+
+    <Fact>
     Public Sub SwitchDataFoldersSwapsBusinessAndDemoDataBothWays()
         Dim root As String = NewFolder()
         For Each folder As String In {"_Data", "_Data - Biz", "_Data - Demo"}
