@@ -123,7 +123,7 @@ Friend Class dlgInternet
         _navList.Clear()
         _navList = Nothing
         _editForm = Nothing
-        ' The clipboard is cleared only if it still holds the last password copied with Copy Pwd.
+        ' The clipboard is cleared only if it still holds the last password put there by Copy Pwd or Open.
         ' On Error Resume Next covers clipboard failures here.
         strTmp = Clipboard.GetText()
         If (strTmp.Length > 0) Then
