@@ -511,9 +511,7 @@ Friend Class dlgAdmin
             procCmd.StartInfo.RedirectStandardError = True
             procCmd.StartInfo.UseShellExecute = False
             procCmd.StartInfo.CreateNoWindow = True
-            Dim startInfo As ProcessStartInfo = procCmd.StartInfo
-            procCmd.Dispose()
-            procCmd = Process.Start(startInfo)
+            procCmd = Process.Start(procCmd.StartInfo)
             procCmd.WaitForExit()
 
             outMsg = procCmd.StandardOutput.ReadToEnd
