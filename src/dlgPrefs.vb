@@ -132,18 +132,20 @@ HandleExit:
 
         Dim aTemp As String = ""
 
-        ' Save the Internet Links password
-        aTemp = Me.txtLinkPwd.Text.Trim
+        ' Save the Internet Links password, unless the dialog was cancelled
+        If Me.DialogResult = DialogResult.OK Then
+            aTemp = Me.txtLinkPwd.Text.Trim
 
-        If aTemp.Length > 0 Then
-            aTemp = gPrefs.EncryptText(aTemp)
-        End If
-        gPrefs.SaveSetting("NetBIOS", "WinBios", aTemp, False)
+            If aTemp.Length > 0 Then
+                aTemp = gPrefs.EncryptText(aTemp)
+            End If
+            gPrefs.SaveSetting("NetBIOS", "WinBios", aTemp, False)
 
-        If aTemp.Length > 0 Then
-            aTemp = Environment.UserName
-            aTemp = gPrefs.EncryptText(aTemp)
-            gPrefs.SaveSetting("NetBIOS", "UserBios", aTemp, False)
+            If aTemp.Length > 0 Then
+                aTemp = Environment.UserName
+                aTemp = gPrefs.EncryptText(aTemp)
+                gPrefs.SaveSetting("NetBIOS", "UserBios", aTemp, False)
+            End If
         End If
 
         LocateMeSave(Me, "")

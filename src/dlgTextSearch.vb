@@ -996,9 +996,10 @@ Friend Class dlgTextSearch
                                          ByVal textToFind As String,
                                          Optional ByVal wordsBefore As Integer = 0,
                                          Optional ByVal wordsAfter As Integer = 0) As List(Of String)
-      ' Splits the text into lines. Each word that contains textToFind as a substring, ignoring
-      ' case, yields a snippet of up to wordsBefore and wordsAfter neighbours, clamped to the
-      ' line. For example, a line reading a b c KEY d e f with 2 and 2 gives "b c KEY d e".
+      ' Splits the text into lines. Each word that starts a run of as many words as textToFind
+      ' has, where the run contains textToFind as a substring ignoring case, yields a snippet of
+      ' the run and up to wordsBefore and wordsAfter neighbours, clamped to the line. For
+      ' example, a line reading a b c KEY d e f with 2 and 2 gives "b c KEY d e".
       ' Duplicate snippets are dropped.
       Dim foundText As New List(Of String)
       Dim line As String = sectionText
@@ -1009,6 +1010,7 @@ Friend Class dlgTextSearch
       Dim ndx1 As Integer = 0
       Dim ndx2 As Integer = 0
       Dim ndx3 As Integer = 0
+      Dim phraseWords As Integer = textToFind.Split(" "c).Length
 
       Try
 
@@ -1035,10 +1037,10 @@ Friend Class dlgTextSearch
               ' Consecutive spaces produce empty words. They are never matched but still count
               ' toward the window.
               If allWords(ndx2).Length > 0 Then
-                If allWords(ndx2).ToLower.Contains(textToFind.ToLower) Then
+                If String.Join(" ", allWords, ndx2, Math.Min(phraseWords, allWords.Length - ndx2)).ToLower.Contains(textToFind.ToLower) Then
 
                   Dim ndxStart As Integer = ndx2 - wordsBefore
-                  Dim ndxEnd As Integer = ndx2 + wordsAfter
+                  Dim ndxEnd As Integer = ndx2 + phraseWords - 1 + wordsAfter
                   If ndxStart < 0 Then ndxStart = 0
                   If ndxEnd > allWords.GetUpperBound(0) Then ndxEnd = allWords.GetUpperBound(0)
                   searchText = ""

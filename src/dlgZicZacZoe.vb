@@ -448,6 +448,11 @@ Friend Class dlgZicZacZoe
             ' and Draws 1.
             _ctrGames += 1
             ResetTheBoard()
+            ' The finished board stays on show until picNew is clicked, so its empty squares take
+            ' no more marks.
+            For Each square As Control In pnlBtns.Controls
+                square.Enabled = False
+            Next
             ' Cleared after ResetTheBoard because SystemPlayerClick acts only while _winner is 0.
             ' This lets the computer keep answering on the next board.
             _winner = 0

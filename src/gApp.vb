@@ -117,6 +117,7 @@ Friend NotInheritable Class gApp
 
             AppExcelActive = gExcel.ExcelExists()
 
+            returnValue = True
         Catch ex As Exception
             gLogs.WriteToLog(ex, True, "")
             ' Exit the Application.
@@ -407,7 +408,7 @@ Friend NotInheritable Class gApp
             dRow.BeginEdit()
 
             '  Check Category value.  If importing, set to 'Imported' if no value exists.
-            If dRow("Label_Category").Length = 0 Then
+            If dRow("Label_Category").ToString.Length = 0 Then
                 If isImporting Then
                     dRow("Label_Category") = "Imported"
                 Else
@@ -444,7 +445,7 @@ Friend NotInheritable Class gApp
             dRow.BeginEdit()
 
             '  Check Category value.  If importing, set to 'Imported' if no value exists.
-            If dRow("Contact_Category").Length = 0 Then
+            If dRow("Contact_Category").ToString.Length = 0 Then
                 If isImporting Then
                     dRow("Contact_Category") = "Imported"
                 Else
@@ -633,7 +634,7 @@ Friend NotInheritable Class gApp
             dRow.BeginEdit()
 
             ' Check Product_Name field.
-            If dRow("Product_Name").Length = 0 Then
+            If dRow("Product_Name").ToString.Length = 0 Then
                 If isImporting Then
                     dRow("Product_Name") = "<New Product>"
                 Else

@@ -9,13 +9,14 @@ Friend NotInheritable Class gExcel
         Dim objExcel As Object = Nothing
 
         ' GetObject throws when Excel is not running. Resume Next leaves objExcel as Nothing, and
-        ' Excel is then created.
+        ' Excel is then created. Only an Excel created here is quit; the user's own stays open.
         objExcel = GetObject(, "Excel.Application")
+        Dim wasRunning As Boolean = Not objExcel Is Nothing
         If objExcel Is Nothing Then objExcel = CreateObject("Excel.Application")
         If Not objExcel Is Nothing Then ExcelExists = True
 
         If Not objExcel Is Nothing Then
-            objExcel.Quit()
+            If Not wasRunning Then objExcel.Quit()
             Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
             GC.Collect()
         End If

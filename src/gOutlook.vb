@@ -1233,8 +1233,8 @@ Friend NotInheritable Class gOutlook
 		'***** SENDFROMEMAIL: An email address.
 
 		On Error Resume Next
-		' The result is False only when Outlook cannot be reached. On Error Resume Next skips
-		' errors after that point, and True is still returned.
+		' The result is False when Outlook cannot be reached, or when any step after that fails,
+		' such as a missing attachment or the send itself.
 		Dim result As Boolean = True
 		Dim x As Integer = 0
 
@@ -1243,6 +1243,7 @@ Friend NotInheritable Class gOutlook
 		If Err.Number = 429 Then ApplOutlook = CreateObject("Outlook.Application")
 
 		If ApplOutlook Is Nothing Then Exit Function
+		Err.Clear()
 
 		Dim NewItem As Object = Nothing
 		NewItem = ApplOutlook.CreateItem(0)
@@ -1280,7 +1281,7 @@ Friend NotInheritable Class gOutlook
 		' With displayMessage the draft is left open for the user; otherwise it is sent at once.
 		If displayMessage Then NewItem.Display Else NewItem.Send
 
-		result = True
+		result = (Err.Number = 0)
 		Return result
 	End Function
 #End Region

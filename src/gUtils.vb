@@ -366,7 +366,7 @@ Friend NotInheritable Class gUtils
         Return selColor
     End Function
 
-    Friend Shared Function ShowFontDialog(ByRef txtBox As Windows.Forms.TextBox) As Boolean
+    Friend Shared Function ShowFontDialog(ByVal txtBox As Windows.Forms.TextBox) As Boolean
         Dim fDlg As FontDialog = New FontDialog()
         Dim retState As Boolean = False
         Try
@@ -379,8 +379,8 @@ Friend NotInheritable Class gUtils
                     txtBox.ForeColor = .Color
                     retState = True
                 Else
-                    ' txtBox is ByRef, so cancelling sets the caller's variable to Nothing and
-                    ' returns False.
+                    ' txtBox is ByVal, so cancelling clears only this copy; the caller's text box
+                    ' is kept and False is returned.
                     txtBox = Nothing
                 End If
             End With
@@ -1811,6 +1811,9 @@ Friend NotInheritable Class gUtils
         ' The two characters taken off keep a margin at the line end. adjustedMaxCharsPerLine can
         ' only narrow the line, never widen it past what the page allows.
         Dim maxCharsPerLine As Integer = CalculateMaxCharsPerLine(fontSize, pageOrientation) - 2
+        ' With no page width (no printer, or a font size other than 8, 9 or 10) the line is 76
+        ' characters wide: 6.5 inches at 10 points, less the two.
+        If maxCharsPerLine < 1 Then maxCharsPerLine = 76
         If adjustedMaxCharsPerLine > 0 Then
             If adjustedMaxCharsPerLine < maxCharsPerLine Then
                 maxCharsPerLine = adjustedMaxCharsPerLine
@@ -1855,8 +1858,8 @@ Friend NotInheritable Class gUtils
                                         fldVal = VB.Format(fldVal, "Short Date")
                                     Case gData.FLDTYPE_NUMERIC
                                         If frmts(x).StartsWith("p") Then
-                                            Dim desimals As Integer = CInt(frmts(x).Replace("p", "").Trim)
-                                            If Not IsNumeric(desimals) Then desimals = 4
+                                            Dim desimals As Integer
+                                            If Not Integer.TryParse(frmts(x).Replace("p", "").Trim, desimals) Then desimals = 4
                                             ' A format such as "p2" shows two decimals as a
                                             ' percentage. For example, 0.125 becomes "12.50%".
                                             fldVal = FormatPercent(fldVal, desimals)
@@ -2224,7 +2227,7 @@ Friend NotInheritable Class gUtils
                     End If
 
                 Case "SQLDATETIME", "TIME"
-                    retType = FLDTYPE_NUMERIC
+                    retType = FLDTYPE_DATE
                     If returnFormatString Then
                         retType = "t"
                     End If
@@ -2312,13 +2315,14 @@ Friend NotInheritable Class gUtils
         Dim objWord As Object = Nothing
 
         ' GetObject throws when Word is not running. Resume Next leaves objWord as Nothing, and
-        ' Word is then created.
+        ' Word is then created. Only a Word created here is quit; the user's own stays open.
         objWord = GetObject(, "word.Application")
+        Dim wasRunning As Boolean = Not objWord Is Nothing
         If objWord Is Nothing Then objWord = CreateObject("word.application")
         If Not objWord Is Nothing Then WordExists = True
 
         If Not objWord Is Nothing Then
-            objWord.Quit()
+            If Not wasRunning Then objWord.Quit()
             System.Runtime.InteropServices.Marshal.ReleaseComObject(objWord)
             GC.Collect()
         End If
@@ -2431,6 +2435,7 @@ Friend NotInheritable Class gUtils
         ' opens it in a normal window, and option 1 prints it hidden. Any other value starts the
         ' file with default settings.
         Dim p As New Process
+        Dim started As Boolean = False
         Try
             ' The system opens the file by its path as written, so backslashes become this
             ' system's separator.
@@ -2471,14 +2476,14 @@ Friend NotInheritable Class gUtils
                 p.StartInfo.UseShellExecute = False
             End If
             'VERB PROPERTIES ARE FIXED.  YOU CAN ONLY USE OPEN, PRINT, OR SAVEAS
-            p.Start()
+            started = p.Start()
         Catch ex As Exception
             gLogs.WriteToLog(ex, False, "")
             retState = False
         Finally
             ' After printing, the method waits for the started program to go idle and then closes
-            ' its main window.
-            If intOption = 1 Then       'For Print
+            ' its main window. When no process was started, there is nothing to wait for.
+            If intOption = 1 And started Then       'For Print
                 If Not p.HasExited Then
                     p.WaitForInputIdle()
                     p.CloseMainWindow()

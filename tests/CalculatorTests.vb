@@ -78,6 +78,11 @@ Public Class CalculatorTests
             CallPrivate(form, "TTTButton_Click", square)
         Next
         Assert.StartsWith("Player X Wins!", form.lblRun.Text)
+        form.Show()
+        form.btnTTT2.PerformClick()
+        form.Close()
+        Assert.Equal("", form.btnTTT2.Text)
+        Assert.Equal("1", form.txtScore2.Text)
     End Sub
 
     <Fact>

@@ -3,10 +3,9 @@ Imports System.Reflection
 Public Class JobRuleTests
     Inherits ProgramTest
 
-    Private Shared Function SalesTable() As DataTable
-        Dim sales As New dlgSales
-        Dim field As Func(Of String, String) = Function(name) CStr(GetType(dlgSales).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(sales))
-        Return gData.CreateEmptyTable(field("_fldNames"), field("_fldTypes"), gApp.TBL_SALES)
+    Private Shared Function FormTable(ByVal form As Windows.Forms.Form, ByVal tableName As String) As DataTable
+        Dim field As Func(Of String, String) = Function(name) CStr(form.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+        Return gData.CreateEmptyTable(field("_fldNames"), field("_fldTypes"), tableName)
     End Function
 
     <Fact>
@@ -14,7 +13,7 @@ Public Class JobRuleTests
         gPrefs.SaveSetting("SalesSettings", "SalesKeyGenerator", "JellyBeans")
         gPrefs.SaveSetting("SalesSettings", "SalesProductVersion", "2.5")
         gPrefs.SaveSetting("SalesSettings", "SalesEmailTemplate", "Inbox\Key Template.eml")
-        Dim sale As DataRow = SalesTable().NewRow
+        Dim sale As DataRow = FormTable(New dlgSales, gApp.TBL_SALES).NewRow
         sale("Product_Name") = "JellyBeans"
         sale("First_Name") = "Ann"
         sale("Last_Name") = "Lee"
@@ -30,6 +29,25 @@ Public Class JobRuleTests
         Assert.StartsWith("JellyBeans: Lee, Ann", sale("SalesBeans_ID").ToString)
         Assert.Equal("2.5", sale("Product_Version").ToString)
         Assert.Equal("Inbox\Key Template.eml", sale("Email_Template").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub RowsWithoutACategoryOrProductGetTheImportedValue()
+        Dim contact As DataRow = FormTable(New dlgAddressBk, gApp.TBL_ADDRESSBK).NewRow
+        contact("Last_Name") = "Lee"
+        Assert.Equal("", gApp.ValidateInput(contact, True, gApp.TBL_ADDRESSBK))
+        Assert.Equal("Imported", contact("Contact_Category"))
+
+        Dim label As DataRow = FormTable(New dlgLabels, gApp.TBL_LABELS).NewRow
+        label("Label_Name") = "Office"
+        Assert.Equal("", gApp.ValidateInput(label, True, gApp.TBL_LABELS))
+        Assert.Equal("Imported", label("Label_Category"))
+
+        Dim sale As DataRow = FormTable(New dlgSales, gApp.TBL_SALES).NewRow
+        sale("Last_Name") = "Lee"
+        sale("City_Name") = "Austin"
+        Assert.Equal("", gApp.ValidateInput(sale, True, gApp.TBL_SALES))
+        Assert.Equal("<New Product>", sale("Product_Name"))
     End Sub
 
     <Fact>
@@ -145,6 +163,23 @@ Public Class JobRuleTests
         answer.Stop()
         Assert.Equal("newer", File.ReadAllText(target & "old.txt"))
         Assert.False(File.Exists(target & "new.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub LinksPasswordIsKeptOnlyWhenThePreferencesAreContinued()
+        Dim saved As New List(Of String)
+        For Each button As Windows.Forms.DialogResult In {Windows.Forms.DialogResult.Cancel, Windows.Forms.DialogResult.OK}
+            Dim prefs As New dlgPrefs
+            prefs.txtLinkPwd.Text = "secret1"
+            Dim answer As Windows.Forms.Timer = AnswerDialogs(Function(shown) button)
+            prefs.ShowSettings({"Desktop Notes"}, {"Desktop Notes"})
+            answer.Stop()
+            saved.Add(gPrefs.ReadSetting("NetBIOS", "WinBios", False))
+        Next
+        gPrefs.DeleteSetting("NetBIOS", "WinBios")
+        gPrefs.DeleteSetting("NetBIOS", "UserBios")
+        Assert.Equal("", saved(0))
+        Assert.Equal("secret1", gPrefs.UnencryptText(saved(1)))
     End Sub
 
     <Fact>

@@ -81,6 +81,17 @@ Public Class PrintingTests
     End Sub
 
     <Fact>
+    Public Sub ReportTextIsMadeWithoutAPageWidthAndWithABarePercentFormat()
+        Dim table As DataTable = gData.CreateEmptyTable("KeyID|Last_Name|Tax_Rate", "VARCHAR|VARCHAR|NUMERIC", "Rates")
+        table.Rows.Add("K1", "Lee", 0.125)
+        Dim answer As Windows.Forms.Timer = AnswerDialogs(Function(shown) Windows.Forms.DialogResult.OK)
+        Dim report As String = gUtils.ConvertDataToText(table, "KeyID|Last_Name|Tax_Rate", "VARCHAR|VARCHAR|NUMERIC", "||p", 11, 0)
+        answer.Stop()
+        Assert.Contains("Lee", report)
+        Assert.Contains("12.5000%", report)
+    End Sub
+
+    <Fact>
     Public Sub LabelsPrintWholeAtTheSheetsPositions()
         Dim field As Func(Of String, FieldInfo) = Function(name) GetType(gPrintLabels).GetField(name, BindingFlags.NonPublic Or BindingFlags.Static)
         field("_labelTexts").SetValue(Nothing, New List(Of String) From {

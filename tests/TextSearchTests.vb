@@ -67,6 +67,7 @@ Public Class TextSearchTests
         hits.Sort()
         Assert.Equal({"with.csv", "with.docx", "with.pdf", "with.rtf", "with.txt", "with.xlsx"}, hits.ToArray)
         Assert.Equal({"quarterly budget is"}, search.SearchFileForText(Path.Combine(folder, "with.docx"), "budget", 1).ToArray)
+        Assert.Equal({"the quarterly budget is"}, search.SearchFileForText(Path.Combine(folder, "with.txt"), "Quarterly Budget", 1).ToArray)
     End Sub
 
 End Class
